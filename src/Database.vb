@@ -7,6 +7,15 @@ Friend MustInherit Class Database
     Private Shared mConnection As OleDbConnection
     Private Shared mLevel As Integer = 0
 
+    ''' <summary>
+    ''' The Encoding column of Outbox and Drafts; the values are SMS.cnEnc*.
+    ''' </summary>
+    Public Enum SMSEncoding As Short
+        GSM = SMS.cnEnc7Bit
+        Octet = SMS.cnEnc8Bit
+        UCS2 = SMS.cnEncUnicode
+    End Enum
+
     Private Shared ReadOnly Property ConnectionString() As String
         Get
 

@@ -176,7 +176,7 @@ Public Class frmContactList
     ''' Makes user text literal inside a RowFilter LIKE pattern. Brackets, * and % are wrapped in
     ''' brackets and a quote is doubled. For example, 50% becomes 50[%] and O'Neil becomes O''Neil.
     ''' </summary>
-    Private Function EscapeFilterText(ByVal Value As String) As String
+    Friend Shared Function EscapeFilterText(ByVal Value As String) As String
         Dim sb As New System.Text.StringBuilder
         For Each ch As Char In Value
             Select Case ch

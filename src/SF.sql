@@ -1,0 +1,13 @@
+-- The database of SMS Frenzy. The OleDb stand-in creates SF.mdb from this file when it is missing.
+-- Yes/No columns are BIT and dates DATETIME, so they read back as Boolean and Date.
+CREATE TABLE Contacts (Id INTEGER PRIMARY KEY AUTOINCREMENT, FirstName TEXT, LastName TEXT, Mobile TEXT, Email TEXT, City TEXT, F1 TEXT, F2 TEXT, F3 TEXT, F4 TEXT, F5 TEXT, BirthDate DATETIME, AnniversaryDate DATETIME, IsActive BIT NOT NULL DEFAULT 1);
+CREATE TABLE ContactCustomFields (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT);
+CREATE TABLE DistributionLists (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT);
+CREATE TABLE CDLMappings (Id INTEGER PRIMARY KEY AUTOINCREMENT, DistributionListId INTEGER NOT NULL, ContactId INTEGER NOT NULL);
+CREATE TABLE Outbox (Id INTEGER PRIMARY KEY AUTOINCREMENT, SMS TEXT, ReceiverContactId INTEGER DEFAULT 0, SenderId TEXT, MobileReceiver TEXT, IsFlash BIT NOT NULL DEFAULT 0, ValidityPeriod SMALLINT DEFAULT 0, Encoding SMALLINT DEFAULT 0, AskDeliveryReport BIT NOT NULL DEFAULT 0, SenderProfileId INTEGER DEFAULT 0, RemoteSMSNo TEXT, Reason TEXT, SendOnDate DATETIME, SentDate DATETIME, SentTimeTaken DOUBLE DEFAULT 0, Port TEXT, Status SMALLINT DEFAULT 0);
+CREATE TABLE Drafts (Id INTEGER PRIMARY KEY AUTOINCREMENT, SMS TEXT, ReceiverContactId INTEGER DEFAULT 0, SenderId TEXT, MobileReceiver TEXT, IsFlash BIT NOT NULL DEFAULT 0, ValidityPeriod SMALLINT DEFAULT 0, Encoding SMALLINT DEFAULT 0, AskDeliveryReport BIT NOT NULL DEFAULT 0, DLId INTEGER DEFAULT 0, SenderProfileId INTEGER DEFAULT 0);
+CREATE TABLE Templates (TemplateId INTEGER PRIMARY KEY AUTOINCREMENT, Title TEXT, Body TEXT, IsReadonly BIT NOT NULL DEFAULT 0);
+CREATE TABLE AutoText (AutoTextId INTEGER PRIMARY KEY AUTOINCREMENT, Title TEXT, RawData TEXT, AlternateText TEXT, IsSystem BIT NOT NULL DEFAULT 0, IsReadonly BIT NOT NULL DEFAULT 0, AutoTextType INTEGER DEFAULT 3);
+CREATE TABLE SenderProfiles (ProfileId INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT, Type INTEGER DEFAULT 1, SenderId TEXT, SenderURL TEXT, SenderURLUnicode TEXT, Model TEXT, Baudrate INTEGER DEFAULT 115200, Device INTEGER DEFAULT 0, manufacturer TEXT, imsi TEXT, DefaultPort TEXT, SMSSendingDelay INTEGER DEFAULT 0);
+-- The contact fields the compose form's Contacts menu offers (AutoTextType 2, AutoText.FIELD_*).
+INSERT INTO AutoText (Title, RawData, AlternateText, IsSystem, IsReadonly, AutoTextType) VALUES ('First Name', '<FirstName>', '', 1, 1, 2), ('Last Name', '<LastName>', '', 1, 1, 2), ('City', '<City>', '', 1, 1, 2), ('Email', '<Email>', '', 1, 1, 2), ('Mobile', '<Mobile>', '', 1, 1, 2), ('F1', '<F1>', '', 1, 1, 2), ('F2', '<F2>', '', 1, 1, 2), ('F3', '<F3>', '', 1, 1, 2), ('F4', '<F4>', '', 1, 1, 2), ('F5', '<F5>', '', 1, 1, 2);

@@ -1,0 +1,16 @@
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub MainWindowStartsWithDashboardDeviceMenuAndFreeEditionTitle()
+        UseNewDataFolder()
+        Dim f As frmMain = ShowMainWindow()
+        Try
+            Assert.Same(f, UIManager.MDIForm)
+            Assert.Equal("0 Active Connection(s)", f.tsdConnections.Text)
+            Assert.StartsWith("SMS Frenzy Standard - FREE Edition", f.Text)
+            Assert.Contains(f.MdiChildren, Function(c) TypeOf c Is frmDashboard)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
