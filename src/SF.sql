@@ -1,6 +1,7 @@
 -- The database of SMS Frenzy. The OleDb stand-in creates SF.mdb from this file when it is missing.
--- Yes/No columns are BIT and dates DATETIME, so they read back as Boolean and Date.
-CREATE TABLE Contacts (Id INTEGER PRIMARY KEY AUTOINCREMENT, FirstName TEXT, LastName TEXT, Mobile TEXT, Email TEXT, City TEXT, F1 TEXT, F2 TEXT, F3 TEXT, F4 TEXT, F5 TEXT, BirthDate DATETIME, AnniversaryDate DATETIME, IsActive BIT NOT NULL DEFAULT 1);
+-- Yes/No columns are BIT and dates DATETIME, so they read back as Boolean and Date. A contact's text
+-- fields default to '', since AutoText.Process puts each of them into a message.
+CREATE TABLE Contacts (Id INTEGER PRIMARY KEY AUTOINCREMENT, FirstName TEXT DEFAULT '', LastName TEXT DEFAULT '', Mobile TEXT DEFAULT '', Email TEXT DEFAULT '', City TEXT DEFAULT '', F1 TEXT DEFAULT '', F2 TEXT DEFAULT '', F3 TEXT DEFAULT '', F4 TEXT DEFAULT '', F5 TEXT DEFAULT '', BirthDate DATETIME, AnniversaryDate DATETIME, IsActive BIT NOT NULL DEFAULT 1);
 CREATE TABLE ContactCustomFields (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT);
 CREATE TABLE DistributionLists (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT);
 CREATE TABLE CDLMappings (Id INTEGER PRIMARY KEY AUTOINCREMENT, DistributionListId INTEGER NOT NULL, ContactId INTEGER NOT NULL);
