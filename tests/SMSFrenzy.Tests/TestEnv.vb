@@ -48,3 +48,32 @@ Friend Module TestEnv
         Return True
     End Function
 End Module
+
+''' <summary>
+''' While it lives, answers every message box that the program shows, and keeps their texts.
+''' </summary>
+Friend Class MessageBoxAnswerer
+    Implements IDisposable
+
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly mAnswer As DialogResult
+    Private WithEvents mTimer As New System.Windows.Forms.Timer With {.Interval = 50}
+
+    Public Sub New(ByVal answer As DialogResult)
+        mAnswer = answer
+        mTimer.Start()
+    End Sub
+
+    Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = mAnswer
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Dispose()
+    End Sub
+End Class
