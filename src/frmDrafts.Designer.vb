@@ -174,7 +174,7 @@ Partial Class frmDrafts
         Me.gvSMS.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
         Me.gvSMS.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.gvSMS.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.gvSMS.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SenderId, Me.MobileReceiver, Me.SMS, Me.ID, Me.ReceiverContactId, Me.IsFlash, Me.ValidityPeriod, Me.Encoding, Me.AskDeliveryReport, Me.DLId, Me.SenderProfileId, Me.DLName, Me.ContactName})
+        Me.gvSMS.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ID, Me.SenderId, Me.MobileReceiver, Me.SMS, Me.ReceiverContactId, Me.IsFlash, Me.ValidityPeriod, Me.Encoding, Me.AskDeliveryReport, Me.DLId, Me.SenderProfileId, Me.DLName, Me.ContactName})
         Me.gvSMS.ContextMenuStrip = Me.cmnOptions
         Me.gvSMS.GridColor = System.Drawing.Color.FromArgb(CType(CType(189, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(189, Byte), Integer))
         Me.gvSMS.Location = New System.Drawing.Point(0, 105)

@@ -2,44 +2,15 @@
 ''' The contact screens driven as a user does, inside the main window.
 ''' </summary>
 Public Class ContactScreenTests
-    Implements IDisposable
+    Inherits ScreenTest
 
-    Private ReadOnly Main As frmMain
-    Private ReadOnly Friends As Integer
-
-    Public Sub New()
-        UseNewDataFolder()
+    Protected Overrides Sub Seed()
         DistributionList.Add("Friends")
-        Friends = CInt(DistributionList.AllItemsInMemory.Rows(0)("Id"))
-        Contact.Add("Ann", "Lee", "0501111111", "ann@mail.test", "Pune", "", "", "", "", "", Friends, Nothing, Nothing, True)
+        Dim friends As Integer = CInt(DistributionList.AllItemsInMemory.Rows(0)("Id"))
+        Contact.Add("Ann", "Lee", "0501111111", "ann@mail.test", "Pune", "", "", "", "", "", friends, Nothing, Nothing, True)
         Contact.Add("Bob", "Roy", "0502222222", "bob@mail.test", "Goa", "", "", "", "", "", 0, Nothing, Nothing, False)
         Contact.Add("Cid", "Das", "0503333333", "cid@mail.test", "Agra", "", "", "", "", "", 0, Nothing, Nothing, True)
-        Main = ShowMainWindow()
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Main.Close()
-    End Sub
-
-    Private Shared Function Shown(ByVal grid As DataGridView) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(s) s).ToArray()
-    End Function
-
-    Private Shared Sub SelectRows(ByVal grid As DataGridView, ByVal ParamArray names() As String)
-        grid.ClearSelection()
-        For Each r As DataGridViewRow In grid.Rows
-            r.Selected = names.Contains(CStr(r.Cells(1).Value))
-        Next
-    End Sub
-
-    Private Function Child(Of T As Form)() As T
-        Application.DoEvents()
-        Return Main.MdiChildren.OfType(Of T)().Single()
-    End Function
-
-    Private Shared Function Receivers(ByVal c As frmComposeSMS) As String()
-        Return c.lstReceivers.Items.Cast(Of Object).Select(Function(i) c.lstReceivers.GetItemText(i)).ToArray()
-    End Function
 
     <Fact>
     Public Sub ListShowsAllOrOneListFiltersAndGreysInactiveContacts()
@@ -85,7 +56,7 @@ Public Class ContactScreenTests
         Assert.Equal({"Ann", "Dan"}, Shown(l.gvContacts))
         Assert.Equal("Acme", Contact.GetAll().Select("FirstName='Dan'")(0)("F1"))
 
-        SelectRows(l.gvContacts, "Dan")
+        SelectRows(l.gvContacts, 1, "Dan")
         l.EditToolStripMenuItem.PerformClick()
         ' Windows brings the focused contact form to the front; closing it activates the list again.
         c.Activate()
@@ -95,7 +66,7 @@ Public Class ContactScreenTests
         Application.DoEvents()
         Assert.Equal({"Ann", "Dana"}, Shown(l.gvContacts))
 
-        SelectRows(l.gvContacts, "Dana")
+        SelectRows(l.gvContacts, 1, "Dana")
         Using New MessageBoxAnswerer(DialogResult.Yes)
             l.DeleteToolStripMenuItem.PerformClick()
         End Using
@@ -110,14 +81,14 @@ Public Class ContactScreenTests
         l.CheckForUpdates()
         Dim work As Integer = l.lstDistributionList.Items.IndexOf("Work")
 
-        SelectRows(l.gvContacts, "Bob", "Cid")
+        SelectRows(l.gvContacts, 1, "Bob", "Cid")
         l.AddToToolStripMenuItem.DropDownItems(work - 1).PerformClick()
-        SelectRows(l.gvContacts, "Ann")
+        SelectRows(l.gvContacts, 1, "Ann")
         l.MoveToToolStripMenuItem.DropDownItems(work - 1).PerformClick()
 
         l.lstDistributionList.SelectedIndex = work
         Assert.Equal({"Ann", "Bob", "Cid"}, Shown(l.gvContacts))
-        SelectRows(l.gvContacts, "Bob")
+        SelectRows(l.gvContacts, 1, "Bob")
         l.RemoveToolStripMenuItem.PerformClick()
         Assert.Equal({"Ann", "Cid"}, Shown(l.gvContacts))
 
@@ -128,7 +99,7 @@ Public Class ContactScreenTests
     <Fact>
     Public Sub SendSMSOpensComposeWithTheSelectedTheShownOrTheList()
         Dim l As frmContactList = frmContactList.ShowMe()
-        SelectRows(l.gvContacts, "Cid")
+        SelectRows(l.gvContacts, 1, "Cid")
         l.btnSendSMS.PerformClick()
         Dim compose As frmComposeSMS = Child(Of frmComposeSMS)()
         Assert.Equal({"Cid (0503333333)"}, Receivers(compose))
@@ -194,7 +165,7 @@ Public Class ContactScreenTests
         book.lstDistributionList.SelectedIndex = 0
         book.txtSearch.Text = "roy"
         Assert.Equal({"Bob"}, Shown(book.gvContacts))
-        SelectRows(book.gvContacts, "Bob")
+        SelectRows(book.gvContacts, 1, "Bob")
         book.btnAddToList.PerformClick()
         Assert.Equal({"Bob (0502222222)"}, Receivers(compose))
         book.Close()

@@ -77,3 +77,55 @@ Friend Class MessageBoxAnswerer
         mTimer.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' A test of the screens: a new database with Seed's rows, and the main window around them.
+''' </summary>
+Public MustInherit Class ScreenTest
+    Implements IDisposable
+
+    Protected ReadOnly Main As frmMain
+
+    Protected Sub New()
+        UseNewDataFolder()
+        Seed()
+        Main = ShowMainWindow()
+    End Sub
+
+    Protected MustOverride Sub Seed()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Main.Close()
+    End Sub
+
+    Protected Function Child(Of T As Form)() As T
+        Application.DoEvents()
+        Return Main.MdiChildren.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>
+    ''' The text of column 1 of each row, sorted.
+    ''' </summary>
+    Protected Shared Function Shown(ByVal grid As DataGridView, Optional ByVal column As String = Nothing) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(If(column Is Nothing, r.Cells(1), r.Cells(column)).FormattedValue)).OrderBy(Function(s) s).ToArray()
+    End Function
+
+    Protected Shared Sub SelectRows(ByVal grid As DataGridView, ByVal column As Integer, ByVal ParamArray values() As String)
+        grid.ClearSelection()
+        For Each r As DataGridViewRow In grid.Rows
+            r.Selected = values.Contains(CStr(r.Cells(column).Value))
+        Next
+    End Sub
+
+    Protected Shared Function Receivers(ByVal c As frmComposeSMS) As String()
+        Return c.lstReceivers.Items.Cast(Of Object).Select(Function(i) c.lstReceivers.GetItemText(i)).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's event through its protected On... method, as a key press or a click does.
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal control As Control, ByVal onMethod As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {e})
+        Application.DoEvents()
+    End Sub
+End Class
