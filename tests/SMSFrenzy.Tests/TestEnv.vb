@@ -50,31 +50,60 @@ Friend Module TestEnv
 End Module
 
 ''' <summary>
-''' While it lives, answers every message box that the program shows, and keeps their texts.
+''' While it lives, answers each form that match picks out, once, when it is shown: a dialog that
+''' the program shows modally waits for this.
 ''' </summary>
-Friend Class MessageBoxAnswerer
+Friend Class FormAnswerer
     Implements IDisposable
 
-    Public ReadOnly Texts As New List(Of String)
-    Private ReadOnly mAnswer As DialogResult
+    Private ReadOnly mMatch As Func(Of Form, Boolean)
+    Private ReadOnly mAnswer As Action(Of Form)
+    Private ReadOnly mAnswered As New List(Of Form)
     Private WithEvents mTimer As New System.Windows.Forms.Timer With {.Interval = 50}
 
-    Public Sub New(ByVal answer As DialogResult)
+    Public Sub New(ByVal match As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
+        mMatch = match
         mAnswer = answer
         mTimer.Start()
     End Sub
 
+    Public Shared Function Answer(Of T As Form)(ByVal action As Action(Of T)) As FormAnswerer
+        Return New FormAnswerer(Function(f) TypeOf f Is T, Sub(f) action(DirectCast(f, T)))
+    End Function
+
     Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = mAnswer
+            If f.Visible AndAlso Not mAnswered.Contains(f) AndAlso mMatch(f) Then
+                mAnswered.Add(f)
+                mAnswer(f)
             End If
         Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         mTimer.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' Answers every message box with answer, and keeps their texts.
+''' </summary>
+Friend Class MessageBoxAnswerer
+    Inherits FormAnswerer
+
+    Public ReadOnly Texts As List(Of String)
+
+    Public Sub New(ByVal answer As DialogResult)
+        Me.New(answer, New List(Of String))
+    End Sub
+
+    Private Sub New(ByVal answer As DialogResult, ByVal texts As List(Of String))
+        MyBase.New(Function(f) f.GetType().Name = "MessageBoxForm",
+                   Sub(f)
+                       texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                       f.DialogResult = answer
+                   End Sub)
+        Me.Texts = texts
     End Sub
 End Class
 
@@ -96,6 +125,7 @@ Public MustInherit Class ScreenTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Main.Close()
+        DeviceConnections.Connections.Clear()
     End Sub
 
     Protected Function Child(Of T As Form)() As T
