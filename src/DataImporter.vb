@@ -45,9 +45,8 @@ Public Class DataImporter
     Public ReadOnly Property ConStringCSV() As String
         Get
             ' The text driver takes the folder as DBQ and the file name as the table. For
-            ' C:\data\list.csv this gives DBQ=C:\data and table [list.csv]. FileName must contain
-            ' a backslash, or Substring(0, -1) throws.
-            Return "Driver={Microsoft Text Driver (*.txt; *.csv)};DBQ=" & FileName.Substring(0, FileName.LastIndexOf("\"))
+            ' C:\data\list.csv this gives DBQ=C:\data and table [list.csv].
+            Return "Driver={Microsoft Text Driver (*.txt; *.csv)};DBQ=" & IO.Path.GetDirectoryName(FileName)
         End Get
     End Property
     Public ReadOnly Property ConStringTally() As String
@@ -158,7 +157,7 @@ Public Class DataImporter
         con = New OdbcConnection(ConStringCSV)
         Try
             Database.ActionStart()
-            adp = New OdbcDataAdapter(String.Format("Select * from [{0}]", FileName.Substring(FileName.LastIndexOf("\") + 1)), con)
+            adp = New OdbcDataAdapter(String.Format("Select * from [{0}]", IO.Path.GetFileName(FileName)), con)
             adp.Fill(dt)
             For i = 0 To dt.Rows.Count - 1
                 msg = String.Format("{0},{1}", i + 1, dt.Rows.Count)
@@ -282,7 +281,7 @@ Public Class DataImporter
         con = New OdbcConnection(ConStringCSV)
         Try
             Database.ActionStart()
-            adp = New OdbcDataAdapter(String.Format("Select * from [{0}]", FileName.Substring(FileName.LastIndexOf("\") + 1)), con)
+            adp = New OdbcDataAdapter(String.Format("Select * from [{0}]", IO.Path.GetFileName(FileName)), con)
             adp.Fill(dt)
             For i = 0 To dt.Rows.Count - 1
                 msg = String.Format("{0},{1}", i + 1, dt.Rows.Count)
