@@ -7,8 +7,10 @@ Public Class RegValues
 
     Private Const Manufacturer As String = "Lanvorix Quanefen"
     Private Const ProductName As String = "SMS Frenzy Standard"
+    ' No trailing backslash: Mono's registry keeps a key opened with one apart from the same key
+    ' read through Registry.GetValue, so a value written would not be read back.
     Private Const PathMachineSubKey As String = "SOFTWARE\" & Manufacturer & "\" & _
-     ProductName & "\"
+     ProductName
     ''' <summary>
     ''' Registry.GetValue needs the hive name in the path, while LocalMachine.OpenSubKey needs the
     ''' subkey path without it. That is why both constants exist.

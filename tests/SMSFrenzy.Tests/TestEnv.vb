@@ -123,9 +123,13 @@ Public MustInherit Class ScreenTest
 
     Protected MustOverride Sub Seed()
 
+    Protected Overridable Sub TearDown()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Main.Close()
         DeviceConnections.Connections.Clear()
+        TearDown()
     End Sub
 
     Protected Function Child(Of T As Form)() As T
