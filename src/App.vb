@@ -7,11 +7,11 @@ Class App
     ''' reaching this handler are not reported.
     ''' </summary>
     Public Shared Sub ShowSuccess(ByVal msg As String)
-
+        UIManager.MDIForm.stbInfo.Text = msg
     End Sub
 
     Public Shared Sub ShowInfo(ByVal msg As String)
-
+        UIManager.MDIForm.stbInfo.Text = msg
     End Sub
 
     Friend Shared Sub HandleExceptions(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)

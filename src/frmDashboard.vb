@@ -160,6 +160,6 @@ Public Class frmDashboard
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-
+        DeviceConnections.Connect(True)
     End Sub
 End Class

@@ -72,6 +72,7 @@ Public Class ContactScreenTests
         End Using
         Assert.Equal({"Ann"}, Shown(l.gvContacts))
         Assert.Equal(3, Contact.GetAll().Rows.Count)
+        Assert.Equal("Contacts were deleted successfully.", Main.stbInfo.Text)
     End Sub
 
     <Fact>

@@ -195,5 +195,15 @@ Public Class MessageListScreenTests
 
         Raise(dash.lbnTillDateSMS, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(dash.lbnTillDateSMS.Links(0)))
         Assert.Equal({"pending"}, Shown(Child(Of frmOutbox)().gvSMS, "SMS"))
+
+        ' "Send SMS" connects a profile to send its pending messages.
+        Dim asked As Boolean
+        Using FormAnswerer.Answer(Of frmSelectSP)(Sub(f)
+                                                      asked = True
+                                                      f.btnCancel.PerformClick()
+                                                  End Sub)
+            Raise(dash.LinkLabel3, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(dash.LinkLabel3.Links(0)))
+        End Using
+        Assert.True(asked)
     End Sub
 End Class
