@@ -78,9 +78,7 @@ Namespace Global.System.Data.OleDb
         Friend Function DataSourceFile() As String
             Dim source As String = GetSetting("Data Source")
             If source.StartsWith("|DataDirectory|", StringComparison.OrdinalIgnoreCase) Then
-                Dim folder As String = TryCast(AppDomain.CurrentDomain.GetData("DataDirectory"), String)
-                If String.IsNullOrEmpty(folder) Then folder = AppDomain.CurrentDomain.BaseDirectory
-                source = Path.Combine(folder, source.Substring("|DataDirectory|".Length).TrimStart("\"c, "/"c))
+                source = Path.Combine(MobUtils.CService.DataFolder, source.Substring("|DataDirectory|".Length).TrimStart("\"c, "/"c))
             End If
             Return source.Replace("\"c, Path.DirectorySeparatorChar)
         End Function

@@ -9,7 +9,7 @@ Friend Module TestEnv
     ''' <summary>
     ''' Points the program at a new, empty data folder and reloads the caches from it.
     ''' </summary>
-    Function UseNewDataFolder() As String
+    Sub UseNewDataFolder()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "smsfrenzy-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         AppDomain.CurrentDomain.SetData("DataDirectory", folder)
@@ -22,8 +22,7 @@ Friend Module TestEnv
         Outbox.GetAll()
         Drafts.GetAll()
         SentSMS.GetAll()
-        Return folder
-    End Function
+    End Sub
 
     ''' <summary>
     ''' The main window, shown as the program shows it at start.
