@@ -197,7 +197,7 @@ Class UIManager
             child = CType(asm.CreateInstance("SMSFrenzy." + Name), Form)
             ShowFormWithPanel(child)
         Else
-            child.Focus()
+            child.Activate()
         End If
         Return child
     End Function

@@ -201,8 +201,12 @@ Public Class frmComposeSMS
     End Sub
     Public Sub RemoveSelectedReceivers()
         If Me.lstReceivers.Items.Count = 0 Then Exit Sub
-        For i As Integer = Me.lstReceivers.SelectedIndices.Count - 1 To 0 Step -1
-            Me.dtReceivers.Rows.RemoveAt(Me.lstReceivers.SelectedIndices(0))
+        Dim selected As New List(Of DataRow)
+        For Each i As Integer In Me.lstReceivers.SelectedIndices
+            selected.Add(CType(Me.lstReceivers.Items(i), DataRowView).Row)
+        Next
+        For Each row As DataRow In selected
+            Me.dtReceivers.Rows.Remove(row)
         Next
     End Sub
     Private Sub RemoveSelectedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedToolStripMenuItem.Click

@@ -125,7 +125,7 @@ Partial Class frmDashboard
         'FlowLayoutPanel3
         '
         Me.FlowLayoutPanel3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FlowLayoutPanel3.AutoSize = True
+        Me.FlowLayoutPanel3.AutoSize = False
         Me.FlowLayoutPanel3.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.FlowLayoutPanel3.Controls.Add(Me.pnlTodays)
         Me.FlowLayoutPanel3.Controls.Add(Me.pnlTomorows)
@@ -417,7 +417,7 @@ Partial Class frmDashboard
         Me.LinkLabel1.TabIndex = 37
         Me.LinkLabel1.TabStop = True
         Me.LinkLabel1.Text = "Create Sender Profile"
-        Me.LinkLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LinkLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'LinkLabel2
         '
@@ -430,7 +430,7 @@ Partial Class frmDashboard
         Me.LinkLabel2.TabIndex = 38
         Me.LinkLabel2.TabStop = True
         Me.LinkLabel2.Text = "Compose SMS"
-        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'LinkLabel3
         '
@@ -443,7 +443,7 @@ Partial Class frmDashboard
         Me.LinkLabel3.TabIndex = 39
         Me.LinkLabel3.TabStop = True
         Me.LinkLabel3.Text = "Send SMS"
-        Me.LinkLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LinkLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'frmDashboard
         '

@@ -96,6 +96,7 @@ Public Class frmManageSenderProfiles
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         lstList.SelectedIndex = -1
+        lstList_SelectedIndexChanged(lstList, EventArgs.Empty)
     End Sub
 
     Private Sub btnReadPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadPort.Click

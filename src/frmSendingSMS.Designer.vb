@@ -98,7 +98,7 @@ Partial Class frmSendingSMS
         '
         Me.pnlBottom.Controls.Add(Me.btnCancel)
         Me.pnlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlBottom.Location = New System.Drawing.Point(0, 156)
+        Me.pnlBottom.Location = New System.Drawing.Point(0, 176)
         Me.pnlBottom.Size = New System.Drawing.Size(380, 44)
         Me.pnlBottom.Name = "pnlBottom"
         Me.pnlBottom.TabIndex = 7
@@ -116,7 +116,7 @@ Partial Class frmSendingSMS
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(380, 200)
+        Me.ClientSize = New System.Drawing.Size(380, 220)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -36,6 +36,12 @@ Public Class ComposeScreenTests
 
         c.RemoveDuplicatesToolStripMenuItem.PerformClick()
         Assert.Equal({"0507654321", "0501234567", "0509999999", "List: Friends"}, Receivers(c))
+
+        c.lstReceivers.ClearSelected()
+        c.lstReceivers.SetSelected(0, True)
+        c.lstReceivers.SetSelected(2, True)
+        c.RemoveSelectedToolStripMenuItem.PerformClick()
+        Assert.Equal({"0501234567", "List: Friends"}, Receivers(c))
     End Sub
 
     <Fact>

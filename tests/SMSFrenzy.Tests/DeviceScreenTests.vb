@@ -66,6 +66,8 @@ Public Class DeviceScreenTests
         Assert.True(WaitFor(Function() p.txtIMSI.Text <> ""))
         Assert.Equal({"404010000000002", "MF100", "ZTE"}, {p.txtIMSI.Text, p.txtModel.Text, p.txtManufacturer.Text})
         p.btnAdd.PerformClick()
+        p.btnClear.PerformClick()
+        Assert.Equal({"", "", "", ""}, {p.txtName.Text, p.txtSenderId.Text, p.txtIMSI.Text, p.lstDefaultPort.Text})
 
         p.lstList.SelectedIndex = p.lstList.Items.IndexOf("Office")
         p.txtName.Text = "Office 2"
