@@ -66,6 +66,22 @@ Namespace Global.MobUtils
         End Property
 
         ''' <summary>
+        ''' The file or folder that this path names whatever the case of its letters, as Windows finds
+        ''' it (the stand-ins of the data drivers share this rule); the path itself when none exists.
+        ''' </summary>
+        Friend Shared Function FindPath(ByVal name As String) As String
+            Dim parent As String = Path.GetDirectoryName(name)
+            If File.Exists(name) OrElse Directory.Exists(name) OrElse String.IsNullOrEmpty(parent) Then Return name
+            parent = FindPath(parent)
+            If Directory.Exists(parent) Then
+                For Each entry As String In Directory.GetFileSystemEntries(parent)
+                    If String.Equals(Path.GetFileName(entry), Path.GetFileName(name), StringComparison.OrdinalIgnoreCase) Then Return entry
+                Next
+            End If
+            Return Path.Combine(parent, Path.GetFileName(name))
+        End Function
+
+        ''' <summary>
         ''' The fields of the modem listed at this port, or Nothing when none is.
         ''' </summary>
         Private Function FindModem() As String()

@@ -41,7 +41,7 @@ Namespace Global.System.Data.Odbc
             Dim m As Match = Regex.Match(mSql, "from\s+(\[[^\]]+\]|\S+)(\s+where\s+(.*))?$", RegexOptions.IgnoreCase)
             Dim table As String = m.Groups(1).Value.Trim("["c, "]"c)
             If Path.GetExtension(table) = "" Then table &= ".csv"
-            Dim file As String = Path.Combine(mConnection.Folder(), table)
+            Dim file As String = MobUtils.CService.FindPath(Path.Combine(mConnection.Folder(), table))
             If Not IO.File.Exists(file) Then Throw New OdbcException(String.Format("[Microsoft][ODBC Text Driver] The Microsoft Jet database engine could not find the object '{0}'.", table))
 
             Dim dt As New DataTable

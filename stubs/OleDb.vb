@@ -73,14 +73,15 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' The file of a Data Source, with |DataDirectory| resolved and backslashes as folders.
+        ''' The file of a Data Source, with |DataDirectory| resolved, backslashes as folders, and found
+        ''' whatever the case of its letters.
         ''' </summary>
         Friend Function DataSourceFile() As String
             Dim source As String = GetSetting("Data Source")
             If source.StartsWith("|DataDirectory|", StringComparison.OrdinalIgnoreCase) Then
                 source = Path.Combine(MobUtils.CService.DataFolder, source.Substring("|DataDirectory|".Length).TrimStart("\"c, "/"c))
             End If
-            Return source.Replace("\"c, Path.DirectorySeparatorChar)
+            Return MobUtils.CService.FindPath(source.Replace("\"c, Path.DirectorySeparatorChar))
         End Function
 
         Friend ReadOnly Property IsExcel() As Boolean

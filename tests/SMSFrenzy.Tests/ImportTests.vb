@@ -129,8 +129,8 @@ Public Class ImportTests
         Dim l As frmContactList = frmContactList.ShowMe()
         l.lstDistributionList.SelectedItem = "Friends"
         Using box As New MessageBoxAnswerer(DialogResult.Yes)
-            Drop(l.gvContacts, DataFile("dropped.txt", "x"))
-            Drop(l.gvContacts, DataFile("dropped.csv", "First,Last,Mobile,Email,City", "Ned,Oz,0504040404,,"))
+            Drop(l.gvContacts, DataFile("Drops/Dropped.txt", "x"))
+            Drop(l.gvContacts, DataFile("Drops/Dropped.CSV", "First,Last,Mobile,Email,City", "Ned,Oz,0504040404,,"))
             Assert.Equal({"File format not supported.", "Do you wish to import contacts from Copied File?"}, box.Texts)
         End Using
         Dim copying As frmCopying = Application.OpenForms.OfType(Of frmCopying)().Single()
@@ -141,7 +141,8 @@ Public Class ImportTests
 
         frmOutbox.ShowMe()
         Dim o As frmOutbox = Child(Of frmOutbox)()
-        Dim sms As String = DataFile("dropped-sms.csv", "Mobile,Text", "0505050505,Dropped")
+        Dim sms As String = DataFile("Drops/SMS.XLS")
+        IO.File.Copy(Workbook("sms.xls"), sms, True)
         Using box As New MessageBoxAnswerer(DialogResult.Yes)
             Drop(o.gvSMS, sms)
             o.lstSP.SelectedIndex = 1
@@ -150,7 +151,7 @@ Public Class ImportTests
         End Using
         copying = Application.OpenForms.OfType(Of frmCopying)().Single()
         Assert.True(WaitFor(Function() copying.btnClose.Enabled))
-        Assert.Equal("1 SMS imported successfully!", copying.lblProgress.Text)
-        Assert.Equal({"Dropped"}, Shown(o.gvSMS, "SMS"))
+        Assert.Equal("2 SMS imported successfully!", copying.lblProgress.Text)
+        Assert.Equal({"Stock is in", "Your order shipped"}, Shown(o.gvSMS, "SMS"))
     End Sub
 End Class
