@@ -145,7 +145,7 @@ Public Class Connection
     Private sendingForm As frmSendingSMS
     ''' <summary>
     ''' While a send is running, a second request only sets IsInQueue and returns; no second thread
-    ''' or form is started.
+    ''' or form is started until the running one closes.
     ''' </summary>
     Private Sub StartSendingSMSinThread()
         If IsSending Then
@@ -187,7 +187,16 @@ Public Class Connection
         TotalFailed = 0
         TotalSent = 0
 
-        If Not srv.Connected Then srv.Connect()
+        Try
+            If Not srv.Connected Then srv.Connect()
+        Catch ex As Exception
+            ' The modem does not answer: the send ends here and the user is asked to reconnect.
+            IsSending = False
+            Database.ActionDone()
+            senderThread.UpdateUI("CLOSE", "")
+            senderThread.UpdateUI("DISCONNECTED", "")
+            Exit Sub
+        End Try
         CurrentSender = SenderId
         For i = 0 To dtOutbox.Rows.Count - 1
             If IsCancelledSending Then Exit For
@@ -240,8 +249,9 @@ Public Class Connection
             End Try
         Next
         IsSending = False
-        senderThread.UpdateUI("CLOSE", "")
+        ' Done before CLOSE, so a queued send started there keeps its own database action.
         Database.ActionDone()
+        senderThread.UpdateUI("CLOSE", "")
     End Sub
 
     Private IsCancelledSending As Boolean
@@ -268,6 +278,8 @@ Public Class Connection
             Case "CLOSE"
                 sendingForm.Close()
                 UIManager.CheckUpdatesForOutbox()
+                ' A send asked for while this one ran starts now.
+                If IsInQueue Then StartSendingSMSinThread()
             Case "DISCONNECTED"
                 If MessageBox.Show("Seems to be disconnected. Retry?", "SMS Frenzy", MessageBoxButtons.RetryCancel) = Windows.Forms.DialogResult.Retry Then
                     Me.Connect()
@@ -283,6 +295,8 @@ Public Class Connection
                 ' Invoke is used only when the event arrives off the MDI form's thread.
                 If UIManager.MDIForm.InvokeRequired Then
                     UIManager.MDIForm.Invoke(New FailedMsgCallBackDelegate(AddressOf ShowMsgFailed), String.Format("{0} Disconnected.{1} -Reason: {2}", Me.SenderProfileName, vbCrLf, e.Message))
+                Else
+                    ShowMsgFailed(String.Format("{0} Disconnected.{1} -Reason: {2}", Me.SenderProfileName, vbCrLf, e.Message))
                 End If
                 Me.Disconnect()
         End Select

@@ -56,16 +56,24 @@ Public Class Modem
         Dim ModemKey, ModemSubKey, serviceTypeKey As RegistryKey
         ModemKey = Registry.LocalMachine.OpenSubKey("SYSTEM\ControlSet001\Enum\Root\MODEM")
         If Not ModemKey Is Nothing Then
-            slist = ModemKey.GetSubKeyNames()
-            For Each ModemSubKeyName In slist
-                ModemSubKey = ModemKey.OpenSubKey(ModemSubKeyName)
-                ' Entries without a FriendlyName are skipped.
-                If Not ModemSubKey.GetValue("FriendlyName") Is Nothing Then
-                    serviceTypeName = ModemSubKey.GetValue("FriendlyName")
-                    serviceTypeKey = Registry.LocalMachine.OpenSubKey("SYSTEM\ControlSet001\Control\Class\" & ModemSubKey.GetValue("Driver"))
-                    If pPort = serviceTypeKey.GetValue("AttachedTo") Then Return serviceTypeName
-                End If
-            Next
+            Using ModemKey
+                slist = ModemKey.GetSubKeyNames()
+                For Each ModemSubKeyName In slist
+                    ModemSubKey = ModemKey.OpenSubKey(ModemSubKeyName)
+                    Using ModemSubKey
+                        ' Entries without a FriendlyName, or whose driver key is missing, are skipped.
+                        If Not ModemSubKey.GetValue("FriendlyName") Is Nothing Then
+                            serviceTypeName = ModemSubKey.GetValue("FriendlyName")
+                            serviceTypeKey = Registry.LocalMachine.OpenSubKey("SYSTEM\ControlSet001\Control\Class\" & ModemSubKey.GetValue("Driver"))
+                            If Not serviceTypeKey Is Nothing Then
+                                Using serviceTypeKey
+                                    If pPort = serviceTypeKey.GetValue("AttachedTo") Then Return serviceTypeName
+                                End Using
+                            End If
+                        End If
+                    End Using
+                Next
+            End Using
         End If
         Return "<Unknown>"
     End Function

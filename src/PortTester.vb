@@ -77,8 +77,8 @@ Public Class PortTester
     Public srv As CService
     ''' <summary>
     ''' Runs on the worker thread; key is the port name given to CallBackThread. An exception after
-    ''' the connection opened still reports Done, with any fields not yet read left at their earlier
-    ''' values.
+    ''' the connection opened still closes the port and reports Done, with any fields not yet read
+    ''' left at their earlier values.
     ''' </summary>
     Public Sub tm_QueryPort(ByVal key As String)
         srv = New CService(key, mBaudRate, "", "", cNetwork)
@@ -100,6 +100,7 @@ Public Class PortTester
         Catch ex As Exception
             If srv.Connected Then
                 'Connection is already successfull
+                srv.Disconnect()
                 cbt.UpdateUI("Done", "Connected to " & key)
             Else
                 ' Any key other than "Done" is treated as a failure by tc_QueryPort.

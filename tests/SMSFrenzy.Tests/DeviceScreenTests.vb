@@ -101,7 +101,17 @@ Public Class DeviceScreenTests
 
     <Fact>
     Public Sub APortWithoutTheModemConnectsNothing()
-        ConnectFromMenu("Home", "COM5")
+        ' A modem entry whose driver key is missing leaves the port lists as they are.
+        Const entry As String = "SYSTEM\ControlSet001\Enum\Root\MODEM\SMSFrenzyTests"
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(entry)
+            key.SetValue("FriendlyName", "Missing Driver Modem")
+            key.SetValue("Driver", "{4d36e96d-e325-11ce-bfc1-08002be10318}\SMSFrenzyTests")
+        End Using
+        Try
+            ConnectFromMenu("Home", "COM5")
+        Finally
+            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(entry)
+        End Try
         Dim query As frmQueryModem = Application.OpenForms.OfType(Of frmQueryModem)().Single()
         Assert.True(WaitFor(Function() query.lblTitle.Text = "Failed to connect: COM5"))
         Assert.Contains("COM5", query.lblMessage.Text)
@@ -148,6 +158,25 @@ Public Class DeviceScreenTests
         Dim pending As DataTable = Outbox.GetBySenderProfile(Shop)
         Assert.Equal(CInt(SMS.Status.Failed), CInt(pending.Rows.Cast(Of DataRow).Single()("Status")))
         Assert.Equal({"bad"}, Shown(o.gvSMS, "SMS"))
+    End Sub
+
+    <Fact>
+    Public Sub AModemThatDoesNotAnswerEndsTheSendAndALaterSendGoesOut()
+        Outbox.Import("one", "SHOP", "0501111111", False, 4, 0, False, Shop)
+        ConnectFromMenu("Shop", "COM7")
+        Assert.True(WaitFor(Function() DeviceConnections.Connections.Count = 1))
+
+        ListModems()
+        Using box As New MessageBoxAnswerer(DialogResult.Cancel)
+            DeviceConnections.Connect(True, Shop)
+            Assert.True(WaitFor(Function() box.Texts.Count = 1))
+            Assert.Equal({"Seems to be disconnected. Retry?"}, box.Texts)
+        End Using
+        Assert.False(Application.OpenForms.OfType(Of frmSendingSMS)().Any())
+
+        ListModems("COM7;404010000000001;Huawei;E173;SN1;11.0;20;90;+919800000001")
+        DeviceConnections.Connect(True, Shop)
+        Assert.True(WaitFor(Function() SentLog().Length = 1 AndAlso Not Application.OpenForms.OfType(Of frmSendingSMS)().Any()))
     End Sub
 
     <Fact>
