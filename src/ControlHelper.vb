@@ -17,7 +17,8 @@ Public Class ControlHelper
             If gv.Rows.Count > 0 Then
                 res = gv.Rows(0).Cells(0).Value
                 For i As Integer = 1 To gv.Rows.Count - 1
-                    res = res & "," & gv.Rows(i).Cells(0).Value
+                    ' The new-row placeholder of a grid that allows adding rows holds no ID.
+                    If Not gv.Rows(i).IsNewRow Then res = res & "," & gv.Rows(i).Cells(0).Value
                 Next
             End If
         End If
@@ -37,7 +38,7 @@ Public Class ControlHelper
         Else
             If gv.Rows.Count > 0 Then
                 For i As Integer = 0 To gv.Rows.Count - 1
-                    list.Add(gv.Rows(i).Cells(0).Value)
+                    If Not gv.Rows(i).IsNewRow Then list.Add(gv.Rows(i).Cells(0).Value)
                 Next
 
             End If
@@ -60,7 +61,7 @@ Public Class ControlHelper
         Else
             If gv.Rows.Count > 0 Then
                 For i As Integer = 0 To gv.Rows.Count - 1
-                    list.Add(DVView.Item(i).Item(IdFieldName))
+                    If Not gv.Rows(i).IsNewRow Then list.Add(DVView.Item(i).Item(IdFieldName))
                 Next
 
             End If

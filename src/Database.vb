@@ -28,8 +28,7 @@ Friend MustInherit Class Database
 
 
     ''' <summary>
-    ''' If opening fails, Application.Exit is requested, but this still returns the unopened
-    ''' connection.
+    ''' If opening fails, Application.Exit is requested and the error is thrown on to the caller.
     ''' </summary>
     Friend Shared Function GetConnectionOpened() As OleDbConnection
 
@@ -47,6 +46,7 @@ Friend MustInherit Class Database
             Catch ex As Exception
                 MessageBox.Show("Unable to connect to a database. Please, verify the path. Closing Application.", "SMS Frenzy", MessageBoxButtons.OK)
                 Windows.Forms.Application.Exit()
+                Throw
             End Try
 
         End If
@@ -78,6 +78,7 @@ Friend MustInherit Class Database
             Catch ex As Exception
                 MessageBox.Show("Unable to connect to a database. Please, verify the path. Closing Application.", "SMS Frenzy", MessageBoxButtons.OK)
                 Windows.Forms.Application.Exit()
+                Throw
             End Try
 
 

@@ -108,6 +108,7 @@ Class UIManager
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim gbr = New LinearGradientBrush(r, ColorTranslator.FromHtml(COLOR_LEFTPANEL_START), ColorTranslator.FromHtml(COLOR_LEFTPANEL_END), LinearGradientMode.Vertical)
         g.FillRectangle(gbr, r)
+        gbr.Dispose()
         g.Dispose()
         Return bmp
     End Function
@@ -121,7 +122,10 @@ Class UIManager
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim gbr = New LinearGradientBrush(r, ColorTranslator.FromHtml(COLOR_RIGHTPANEL_START), ColorTranslator.FromHtml(COLOR_RIGHTPANEL_END), LinearGradientMode.Vertical)
         g.FillRectangle(gbr, r)
-        g.DrawLine(New Pen(ColorTranslator.FromHtml(UIManager.COLOR_BOTTOM_PANEL_BORDER), 1), 0, 0, 0, r.Height)
+        gbr.Dispose()
+        Using borderPen As New Pen(ColorTranslator.FromHtml(UIManager.COLOR_BOTTOM_PANEL_BORDER), 1)
+            g.DrawLine(borderPen, 0, 0, 0, r.Height)
+        End Using
         g.Dispose()
         Return bmp
     End Function
@@ -136,6 +140,7 @@ Class UIManager
         Dim gbr = New SolidBrush(ColorTranslator.FromHtml(COLOR_BOTTOM_PANEL_BORDER))
         g.Clear(ColorTranslator.FromHtml(COLOR_BOTTOM_PANEL))
         g.FillRectangle(gbr, r)
+        gbr.Dispose()
         g.Dispose()
         Return bmp
     End Function
@@ -148,8 +153,12 @@ Class UIManager
         Dim bmp As Bitmap = New Bitmap(r.Width, 22)
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.Clear(ColorTranslator.FromHtml(COLOR_STATUS_BAR))
-        g.DrawLine(New Pen(ColorTranslator.FromHtml(COLOR_STATUS_BAR_BORDER), 1), 0, 0, 2, 0)
-        g.DrawLine(New Pen(ColorTranslator.FromHtml(COLOR_BACKGROUND), 1), 0, 1, 2, 1)
+        Using borderPen As New Pen(ColorTranslator.FromHtml(COLOR_STATUS_BAR_BORDER), 1)
+            g.DrawLine(borderPen, 0, 0, 2, 0)
+        End Using
+        Using highlightPen As New Pen(ColorTranslator.FromHtml(COLOR_BACKGROUND), 1)
+            g.DrawLine(highlightPen, 0, 1, 2, 1)
+        End Using
         g.Dispose()
         Return bmp
     End Function
@@ -393,6 +402,7 @@ Class UIManager
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim gbr = New LinearGradientBrush(r, ColorTranslator.FromHtml(COLOR_TOPPANEL_START), ColorTranslator.FromHtml(COLOR_TOPPANEL_END), LinearGradientMode.Horizontal)
         g.FillRectangle(gbr, r)
+        gbr.Dispose()
         g.Dispose()
         Return bmp
     End Function
@@ -406,6 +416,7 @@ Class UIManager
         Dim gbr = New SolidBrush(ColorTranslator.FromHtml(COLOR_BOTTOM_PANEL_BORDER))
         g.Clear(ColorTranslator.FromHtml(COLOR_BOTTOM_PANEL))
         g.FillRectangle(gbr, r)
+        gbr.Dispose()
         g.Dispose()
         Return bmp
     End Function

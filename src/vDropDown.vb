@@ -57,7 +57,9 @@ Public Class vDropDown
             TextFormatFlags.VerticalCenter
 
         ' Filling the whole client area also covers the native arrow button.
-        g.FillRectangle(New SolidBrush(BackColor), thumbrec)
+        Using backBrush As New SolidBrush(BackColor)
+            g.FillRectangle(backBrush, thumbrec)
+        End Using
         ' Moves the text 4 pixels in from the left edge. NoPadding drops the renderer's own
         ' margin.
         thumbrec.Offset(4, 0)
