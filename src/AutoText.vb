@@ -54,11 +54,14 @@ Public Class AutoText
         cmd.Parameters.AddWithValue("AlternateText", AlternateText)
 
         Database.ActionStart()
-        cmd.ExecuteNonQuery()
-        GetAll()
-        Database.ActionDone()
+        Try
+            cmd.ExecuteNonQuery()
+            GetAll()
+        Finally
+            Database.ActionDone()
 
-        cmd.Dispose()
+            cmd.Dispose()
+        End Try
         ChangesMade()
     End Sub
 
@@ -111,6 +114,8 @@ Public Class AutoText
             Dim id As Integer
             If Integer.TryParse(part.Trim(), id) Then ids.Add(id.ToString())
         Next
+        ' With no id there is nothing to delete.
+        If ids.Count = 0 Then cmd.Dispose() : Exit Sub
         cmd.CommandText = String.Format("Delete from AutoText where AutoTextId in ({0})", String.Join(",", ids))
 
         Database.ActionStart()

@@ -12,14 +12,16 @@ Public Class Drafts
     Public Shared ReadOnly Property AllItemsInMemory As DataTable
         Get
             If mdtAllItems Is Nothing Then
-                GetAll(Database.GetCommand)
+                GetAll()
             End If
             Return mdtAllItems
         End Get
     End Property
 
     Public Shared Function GetAll() As DataTable
-        GetAll(Database.GetCommand)
+        Using cmd As OleDb.OleDbCommand = Database.GetCommand
+            GetAll(cmd)
+        End Using
         Return mdtAllItems
     End Function
     Public Shared Function GetAll(cmd As OleDb.OleDbCommand) As DataTable

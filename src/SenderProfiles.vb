@@ -119,6 +119,8 @@ Public Class SenderProfiles
             Dim n As Integer
             If Integer.TryParse(part.Trim(), n) Then ids.Add(n.ToString())
         Next
+        ' With no id there is nothing to delete.
+        If ids.Count = 0 Then cmd.Dispose() : Exit Sub
         cmd.CommandText = String.Format("Delete from SenderProfiles where ProfileId in ({0})", String.Join(",", ids))
         ActionStart()
         cmd.ExecuteNonQuery()

@@ -52,6 +52,8 @@ Public Class SentSMS
             Dim n As Integer
             If Integer.TryParse(part.Trim(), n) Then ids.Add(n.ToString())
         Next
+        ' With no id there is nothing to delete.
+        If ids.Count = 0 Then cmd.Dispose() : Exit Sub
         cmd.CommandText = String.Format("Delete from Outbox where id in ({0})", String.Join(",", ids))
         ActionStart()
         cmd.ExecuteNonQuery()

@@ -59,6 +59,8 @@ Public Class frmComposeSMS
 
     Public Sub PopulateSenders()
         Me.dvSenders = New DataView(SenderProfiles.AllItemsInMemory)
+        ' The view holds only the listed types, so the combo index is also the view index.
+        Me.dvSenders.RowFilter = "Type = 1 OR Type = 3"
         Me.lstSenders.Items.Clear()
         For i As Integer = 0 To Me.dvSenders.Count - 1
             Dim row As DataRow = Me.dvSenders(i).Row
@@ -674,7 +676,7 @@ Public Class frmComposeSMS
     ''' EditDrafts or EditOutbox sets them again.
     ''' </summary>
     Public Sub ResetForm()
-        lstSenders.SelectedIndex = 0
+        If lstSenders.Items.Count > 0 Then lstSenders.SelectedIndex = 0
         dtReceivers.Rows.Clear()
         txtSMS.Text = String.Empty
         txtMobiles.Text = String.Empty

@@ -44,8 +44,8 @@ Public Class frmDrafts
     End Sub
 
     Public Sub PopulateDrafts()
-        ' Each call builds a new view, so any search filter typed earlier is replaced by the
-        ' profile filter.
+        ' Each call builds a new view with the profile filter; search text typed earlier is
+        ' applied on top of it again.
         dvDrafts = New System.Data.DataView(Drafts.GetAll())
         gvSMS.DataSource = dvDrafts
         If CurrentSPId = 0 Then
@@ -53,6 +53,7 @@ Public Class frmDrafts
         Else
             dvDrafts.RowFilter = String.Format("SenderProfileId={0}", CurrentSPId)
         End If
+        If txtSearch.Text <> "" Then txtSearch_TextChanged(txtSearch, EventArgs.Empty)
         PopulationDateDrafts = Now
     End Sub
 
@@ -192,7 +193,7 @@ Public Class frmDrafts
 
 
         ShowProgress(rowCount + 1, rowCount, "")
-        Database.ActionStart()
+        Database.ActionDone()
 
         ' Offline, messages stay in the outbox and no device connection is attempted.
         If Not App.IsOffline Then
@@ -237,6 +238,8 @@ Public Class frmDrafts
     Public Sub CheckForUpdates()
         If SenderProfiles.LastDateUpdated > PopulationDateSP Then
             PopulateSP()
+            ' The rebuilt list has no selection; All Items reloads the drafts to match it.
+            lstSP.SelectedIndex = 0
         ElseIf Drafts.LastDateUpdated > PopulationDateDrafts Then
             PopulateDrafts()
         End If
@@ -258,6 +261,7 @@ Public Class frmDrafts
                     filterText.Append(ch)
             End Select
         Next
-        dvDrafts.RowFilter = String.Format("SMS like '%{0}%' or MobileReceiver like '%{0}%' or ContactName like '%{0}%'", filterText.ToString())
+        ' The chosen profile stays a condition of the search.
+        dvDrafts.RowFilter = String.Format("(SMS like '%{0}%' or MobileReceiver like '%{0}%' or ContactName like '%{0}%')", filterText.ToString()) & IIf(CurrentSPId = 0, "", " and SenderProfileId=" & CurrentSPId)
     End Sub
 End Class

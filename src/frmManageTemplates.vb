@@ -127,7 +127,7 @@ Public Class frmManageTemplates
         ' Widest encoding is checked first and each loop stops at the first hit, so any character
         ' above 255 gives Unicode (2) even if others are only above 127.
         For i = 0 To txtSMS.Text.Length - 1 Step 1
-            If Asc(txtSMS.Text.Chars(i)) > 255 Then
+            If AscW(txtSMS.Text.Chars(i)) > 255 Then
                 EncodingType = "Unicode"
                 SMSEncoding = 2
                 Exit For
@@ -137,7 +137,7 @@ Public Class frmManageTemplates
         'Check if 8-Bit(Octet)
         If EncodingType = "" Then
             For i = 0 To txtSMS.Text.Length - 1 Step 1
-                If Asc(txtSMS.Text.Chars(i)) > 127 Then
+                If AscW(txtSMS.Text.Chars(i)) > 127 Then
                     EncodingType = "8-Bit(Octet)"
                     SMSEncoding = 1
                     Exit For

@@ -71,6 +71,8 @@ Public Class frmOutbox
         Else
             dvOutbox.RowFilter = String.Format("SenderProfileId={0}", CurrentSPId)
         End If
+        ' Search text typed earlier is applied on top of the profile filter again.
+        If txtSearch.Text <> "" Then txtSearch_TextChanged(txtSearch, EventArgs.Empty)
         PopulationDateOutbox = Now
     End Sub
 
@@ -215,10 +217,11 @@ Public Class frmOutbox
 
     Sub CheckForUpdates()
 
-        ' Because of ElseIf, a profile change only reloads the list; PopulateSP does not reload
-        ' the outbox.
+        ' After a profile change the rebuilt list has no selection; All Items reloads the outbox
+        ' to match it.
         If SenderProfiles.LastDateUpdated > PopulationDateSP Then
             PopulateSP()
+            lstSP.SelectedIndex = 0
         ElseIf Outbox.LastDateUpdated > PopulationDateOutbox Then
             PopulateOutbox()
         End If
@@ -258,7 +261,7 @@ Public Class frmOutbox
                 Case Else : sb.Append(ch)
             End Select
         Next
-        ' This replaces the whole RowFilter, including the profile filter set in PopulateOutbox.
-        dvOutbox.RowFilter = String.Format("SMS like '%{0}%' or MobileReceiver like '%{0}%' or ContactName like '%{0}%'", sb.ToString())
+        ' The chosen profile stays a condition of the search.
+        dvOutbox.RowFilter = String.Format("(SMS like '%{0}%' or MobileReceiver like '%{0}%' or ContactName like '%{0}%')", sb.ToString()) & IIf(CurrentSPId = 0, "", " and SenderProfileId=" & CurrentSPId)
     End Sub
 End Class

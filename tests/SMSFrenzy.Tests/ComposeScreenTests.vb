@@ -7,6 +7,8 @@ Public Class ComposeScreenTests
     Const Footer As String = " -SMS sent using SMS Frenzy Standard"
 
     Protected Overrides Sub Seed()
+        ' A profile of a type that compose does not list comes first.
+        SenderProfiles.AddNew("Web", 2, "WEB", "", "", "", "115200", 0, "", "", "", "0")
         SenderProfiles.AddNew("Shop", 1, "SHOP", "", "", "", "115200", 0, "", "404001", "", "0")
         DistributionList.Add("Friends")
         Dim friends As Integer = CInt(DistributionList.AllItemsInMemory.Rows(0)("Id"))
@@ -88,6 +90,7 @@ Public Class ComposeScreenTests
         Assert.Equal(0, CInt(saved.Rows(0)("DLId")))
         Assert.Equal("Friends", saved.Rows(1)("DLName"))
         Assert.Equal("Hi <FirstName>", saved.Rows(1)("SMS"))
+        Assert.Equal({"SHOP", "Shop"}, {CStr(saved.Rows(0)("SenderId")), CStr(SenderProfiles.AllItemsInMemory.Select("ProfileId=" & saved.Rows(0)("SenderProfileId"))(0)("Name"))})
         Application.DoEvents()
         Assert.Empty(Main.MdiChildren.OfType(Of frmComposeSMS)())
     End Sub
@@ -100,8 +103,8 @@ Public Class ComposeScreenTests
         c.txtSMS.Text = "Hi <FirstName>"
         c.btnOutbox.PerformClick()
 
-        Dim texts As String() = Outbox.GetAll().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("MobileReceiver") & ":" & r("SMS"))).OrderBy(Function(s) s).ToArray()
-        Assert.Equal({"0501111111:Hi Ann" & Footer, "0502222222:Hi Bob" & Footer, "0509999999:Hi <FirstName>" & Footer}, texts)
+        Dim texts As String() = Outbox.GetAll().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("SenderId") & ":" & r("MobileReceiver") & ":" & r("SMS"))).OrderBy(Function(s) s).ToArray()
+        Assert.Equal({"SHOP:0501111111:Hi Ann" & Footer, "SHOP:0502222222:Hi Bob" & Footer, "SHOP:0509999999:Hi <FirstName>" & Footer}, texts)
         Assert.Empty(DeviceConnections.Connections)
         Assert.Empty(Application.OpenForms.OfType(Of frmSelectSP)())
     End Sub
@@ -115,7 +118,7 @@ Public Class ComposeScreenTests
             Assert.Equal({"Please, add at least one recepient."}, box.Texts)
         End Using
 
-        SenderProfiles.Delete(CStr(SenderProfiles.AllItemsInMemory.Rows(0)("ProfileId")))
+        SenderProfiles.Delete(CStr(SenderProfiles.AllItemsInMemory.Select("Name='Shop'")(0)("ProfileId")))
         frmDrafts.ShowMe()
         c.Activate()
         Application.DoEvents()

@@ -38,6 +38,9 @@ Public Class MessageListScreenTests
 
         f.lstSP.SelectedIndex = 1
         Assert.Equal({"Hi <FirstName>", "Party"}, Shown(f.gvSMS, "SMS"))
+        f.txtSearch.Text = "r"
+        Assert.Equal({"Hi <FirstName>", "Party"}, Shown(f.gvSMS, "SMS"))
+        f.txtSearch.Text = ""
         f.lstSP.SelectedIndex = 0
         f.txtSearch.Text = "PART"
         Assert.Equal({"Party"}, Shown(f.gvSMS, "SMS"))
@@ -75,6 +78,9 @@ Public Class MessageListScreenTests
 
         o.lstSP.SelectedIndex = 2
         Assert.Equal({"two"}, Shown(o.gvSMS, "SMS"))
+        o.txtSearch.Text = "o"
+        Assert.Equal({"two"}, Shown(o.gvSMS, "SMS"))
+        o.txtSearch.Text = ""
         o.lstSP.SelectedIndex = 0
         o.txtSearch.Text = "ON"
         Assert.Equal({"one"}, Shown(o.gvSMS, "SMS"))
@@ -142,6 +148,8 @@ Public Class MessageListScreenTests
         t.txtSMS.Text = "60% off"
         t.btnUpdate.PerformClick()
         Assert.Equal("60% off", Templates.AllItemsInMemory.Select("Title='Promo'")(0)("Body"))
+        t.txtSMS.Text = "Cyrillic " & ChrW(&H416)
+        Assert.Equal("Unicode Encoding", t.lblEncoding.Text)
 
         t.lstList.SelectedIndex = t.lstList.Items.IndexOf("Fixed")
         Using New MessageBoxAnswerer(DialogResult.OK)
