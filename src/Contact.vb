@@ -163,7 +163,6 @@ Class Contact
         intCount = cmd.ExecuteScalar
         Database.ActionDone()
         cmd.Dispose()
-        LastDateUpdated = Now
         Return intCount
     End Function
 
@@ -189,7 +188,6 @@ Class Contact
         intCount = cmd.ExecuteScalar
         Database.ActionDone()
         cmd.Dispose()
-        LastDateUpdated = Now
         Return intCount
     End Function
 End Class

@@ -106,6 +106,8 @@ Public Class frmContactList
         End If
         ' The grid binds to DefaultView, so the search RowFilter applies to this same view.
         Me.gvContacts.DataSource = dtContacts.DefaultView
+        ' Search text typed earlier filters the new view too.
+        If txtSearch.Text <> "" Then txtSearch_TextChanged(txtSearch, EventArgs.Empty)
         PopulationDateContacts = Now
         ' A fresh load has no selected rows, so the selected count is reported as 0.
         UIManager.MDIForm.ShowItemCount(dtContacts.Rows.Count, 0)

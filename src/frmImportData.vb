@@ -151,6 +151,7 @@ Public Class frmImportData
         RaiseEvent WizardStepValidate(Me, _args)
 
         If (Not _args.Cancel) Then
+            mStepsBefore.Push(mCurrentStepIndex)
             If (Not _args.JumpTo = StepNames.None) Then
                 ShowStep(_args.JumpTo)
             Else
@@ -164,9 +165,11 @@ Public Class frmImportData
     End Sub
 
 
+    ' The steps that Next left, latest last.
+    Private mStepsBefore As New Stack(Of StepNames)
     Private Sub PreviousStep()
-        ' Always goes back by one value, even when the forward move jumped over steps.
-        ShowStep(CInt(mCurrentStepIndex) - 1)
+        ' Goes back to the step that Next came from, also when the forward move jumped over steps.
+        ShowStep(mStepsBefore.Pop())
     End Sub
 
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
@@ -185,6 +188,8 @@ Public Class frmImportData
         If (CantClose) Then
             e.Cancel = True
             MessageBox.Show("Sorry, form can not be closed while importing data", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf mOutApp IsNot Nothing Then
+            mOutApp.Quit()
         End If
     End Sub
 
@@ -297,14 +302,14 @@ Public Class frmImportData
         End Select
     End Sub
 
+    ' The folders kept in the tree belong to this application, so it is quit when the form closes.
+    Private mOutApp As Outlook.Application
     Public Sub ListOutlookContactFolders()
-        Dim _OutApp As New Outlook.Application
+        If mOutApp Is Nothing Then mOutApp = New Outlook.Application
 
         tvOutlookFolders.Nodes.Clear()
 
-        LoadNode(Nothing, _OutApp.Session.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderContacts))
-
-        _OutApp.Quit()
+        LoadNode(Nothing, mOutApp.Session.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderContacts))
 
         tvOutlookFolders.ExpandAll()
     End Sub
@@ -458,6 +463,10 @@ Public Class frmImportData
                 ' Stored as the list position (0 is 7 Bit, 1 is 8 Bit, 2 is Unicode), so the item
                 ' order set in the designer must not change.
                 Importer.SMSEncoding = Me.lstSMSEncoding.SelectedIndex
+                If (Me.lstSMSSenderProfiles.SelectedIndex < 0) Then
+                    MessageBox.Show("Please, Select Sender Profile.", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return False
+                End If
                 Importer.SenderProfileId = dvSenders.Item(mSenderRows(Me.lstSMSSenderProfiles.SelectedIndex)).Item("ProfileId")
                 Importer.SenderId = dvSenders.Item(mSenderRows(Me.lstSMSSenderProfiles.SelectedIndex)).Item("SenderId")
                 Return True

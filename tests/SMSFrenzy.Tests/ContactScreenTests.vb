@@ -26,6 +26,10 @@ Public Class ContactScreenTests
         Assert.Equal({"Cid"}, Shown(l.gvContacts))
         l.txtSearch.Text = "Not Active"
         Assert.Equal({"Bob"}, Shown(l.gvContacts))
+        l.lstDistributionList.SelectedIndex = 1
+        Assert.Empty(Shown(l.gvContacts))
+        l.lstDistributionList.SelectedIndex = 0
+        Assert.Equal({"Bob"}, Shown(l.gvContacts))
         l.txtSearch.Text = "active"
         Assert.Equal({"Ann", "Cid"}, Shown(l.gvContacts))
         l.txtSearch.Text = ""

@@ -83,7 +83,11 @@ Public Class ImportTests
     <Fact>
     Public Sub ContactsFromTallyAreTheSundryDebtorsLedgers()
         DataFile("TallyODBC/Ledger.csv", "`$Name`,`$Parent`,`$LedgerFax`", "Jay Traders,Sundry Debtors,0508888888", "Power Co,Sundry Creditors,0509999999")
-        Dim w As frmImportData = RunWizard(2)
+        ' Back from the confirmation goes to the step that Next left.
+        Dim w As frmImportData = RunWizard(2, Sub(f)
+                                                  f.btnBack.PerformClick()
+                                                  Assert.True(f.lstFileTypes.Visible)
+                                              End Sub)
         Assert.Equal("1 contacts imported successfully!", w.lblResult.Text)
         Assert.Equal({"Jay Traders 0508888888"}, Names(Contact.GetAll()))
         w.Close()
@@ -117,6 +121,20 @@ Public Class ImportTests
 
         Dim rows = Outbox.GetBySenderProfile(Shop).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("MobileReceiver"), r("SMS"), r("SenderId"), r("Encoding"), r("IsFlash"), r("AskDeliveryReport"))).ToArray()
         Assert.Equal({"0501|Hello|SHOP|2|True|False", "0502|Bye|SHOP|2|True|False", "0503333333|Stock is in|SHOP|0|False|True", "504444444|Your order shipped|SHOP|0|False|True"}, rows)
+
+        ' With no sender profile the options step asks for one.
+        SenderProfiles.Delete(CStr(Shop))
+        w = New frmImportData
+        w.Show()
+        w.lstFileTypes.SelectedIndex = 4
+        w.btnNext.PerformClick()
+        w.txtFileName.Text = file
+        w.btnNext.PerformClick()
+        Using box As New MessageBoxAnswerer(DialogResult.OK)
+            w.btnNext.PerformClick()
+            Assert.Equal({"Please, Select Sender Profile."}, box.Texts)
+        End Using
+        w.Close()
     End Sub
 
     Private Shared Sub Drop(ByVal grid As DataGridView, ByVal file As String)
