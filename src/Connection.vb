@@ -190,7 +190,9 @@ Public Class Connection
         Try
             If Not srv.Connected Then srv.Connect()
         Catch ex As Exception
-            ' The modem does not answer: the send ends here and the user is asked to reconnect.
+            ' The modem does not answer: the send ends here and the user is asked to reconnect. The
+            ' service is dropped, so the next send opens the port that the reconnect chose.
+            srv = Nothing
             IsSending = False
             Database.ActionDone()
             senderThread.UpdateUI("CLOSE", "")
