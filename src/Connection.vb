@@ -294,11 +294,12 @@ Public Class Connection
             Case QueryStatus.StatusError
                 ' Removed directly from the list, so no menu rebuild happens on this line.
                 DeviceConnections.Connections.Remove(Me)
+                Dim msg As String = String.Format("{0} Disconnected.{1} -Reason: {2}", Me.SenderProfileName, vbCrLf, e.Message)
                 ' Invoke is used only when the event arrives off the MDI form's thread.
                 If UIManager.MDIForm.InvokeRequired Then
-                    UIManager.MDIForm.Invoke(New FailedMsgCallBackDelegate(AddressOf ShowMsgFailed), String.Format("{0} Disconnected.{1} -Reason: {2}", Me.SenderProfileName, vbCrLf, e.Message))
+                    UIManager.MDIForm.Invoke(New FailedMsgCallBackDelegate(AddressOf ShowMsgFailed), msg)
                 Else
-                    ShowMsgFailed(String.Format("{0} Disconnected.{1} -Reason: {2}", Me.SenderProfileName, vbCrLf, e.Message))
+                    ShowMsgFailed(msg)
                 End If
                 Me.Disconnect()
         End Select
