@@ -1,11 +1,5 @@
-Imports cont
-
 Class App
 
-    ''' <summary>
-    ''' Only database errors get a message, shown as the error code and text. Other exceptions
-    ''' reaching this handler are not reported.
-    ''' </summary>
     Public Shared Sub ShowSuccess(ByVal msg As String)
         UIManager.MDIForm.stbInfo.Text = msg
     End Sub
@@ -14,6 +8,10 @@ Class App
         UIManager.MDIForm.stbInfo.Text = msg
     End Sub
 
+    ''' <summary>
+    ''' Only database errors get a message, shown as the error code and text. Other exceptions
+    ''' reaching this handler are not reported.
+    ''' </summary>
     Friend Shared Sub HandleExceptions(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
         If TypeOf e.Exception Is OleDb.OleDbException Then
             Dim ex As OleDb.OleDbException = e.Exception
