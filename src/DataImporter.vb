@@ -379,7 +379,7 @@ Public Class DataImporter
                 ' default of False.
                 di.IsFlash = False
                 di.SenderId = ""
-                di.SMSEncoding = 1
+                di.SMSEncoding = Database.SMSEncoding.Octet
                 cp.Show()
                 di.Import()
             End If

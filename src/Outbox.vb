@@ -105,7 +105,7 @@ Public Class Outbox
         cmd.Parameters.AddWithValue("Encoding", Encoding)
         cmd.Parameters.AddWithValue("AskDeliveryReport", AskDeliveryReport)
         cmd.Parameters.AddWithValue("SenderProfileId", SenderProfileId)
-        cmd.Parameters.AddWithValue("Status", 0)
+        cmd.Parameters.AddWithValue("Status", SMS.Status.Unsent)
         cmd.Parameters.Add("SendOnDate", OleDbType.Date)
         cmd.Parameters("SendOnDate").Value = Now
 
@@ -145,7 +145,7 @@ Public Class Outbox
         cmd.Parameters.AddWithValue("Encoding", Encoding)
         cmd.Parameters.AddWithValue("AskDeliveryReport", AskDeliveryReport)
         cmd.Parameters.AddWithValue("SenderProfileId", SenderProfileId)
-        cmd.Parameters.AddWithValue("Status", 0)
+        cmd.Parameters.AddWithValue("Status", SMS.Status.Unsent)
         cmd.Parameters.Add("SendOnDate", OleDbType.Date)
         cmd.Parameters("SendOnDate").Value = SendOnDate
 

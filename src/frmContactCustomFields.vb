@@ -17,7 +17,7 @@ Public Class frmContactCustomFields
         ' Read before Clear, since clearing the items drops the selection.
         Dim selectedIndex As Integer = Me.lstList.SelectedIndex
         ' At most five rows are shown, so seven fields in the view list only the first five.
-        Dim itemCount As Integer = IIf(dvCF.Count > 5, 5, dvCF.Count)
+        Dim itemCount As Integer = IIf(dvCF.Count > ContactCustomFields.MAX_FIELD_COUNT, ContactCustomFields.MAX_FIELD_COUNT, dvCF.Count)
         Me.lstList.Items.Clear()
         For i As Integer = 0 To itemCount - 1
             Me.lstList.Items.Add(dvCF.Item(i)("Name"))
@@ -36,8 +36,8 @@ Public Class frmContactCustomFields
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If Me.txtListName.Text.Length = 0 Then
             MessageBox.Show("Please, Enter Field Name", "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf lstList.Items.Count >= 5 Then
-            MessageBox.Show(String.Format("Maximum {0} Fields can be added", 5), "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf lstList.Items.Count >= ContactCustomFields.MAX_FIELD_COUNT Then
+            MessageBox.Show(String.Format("Maximum {0} Fields can be added", ContactCustomFields.MAX_FIELD_COUNT), "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             ContactCustomFields.Add(Me.txtListName.Text)
             Me.IsChanged = True

@@ -36,8 +36,7 @@ Public Class frmImportData
 
     ''' <summary>
     ''' The numeric values matter. Start through Finish are 1 to 7: they index mTitles through
-    ''' Choose, name the Panel controls and are tested as 1 and 7 in ShowStep. None (0) only marks
-    ''' "no jump".
+    ''' Choose and name the Panel controls. None (0) only marks "no jump".
     ''' </summary>
     Friend Enum StepNames
         None
@@ -115,10 +114,10 @@ Public Class frmImportData
 
 
         Select Case mCurrentStepIndex
-            Case 1
+            Case StepNames.Start
                 'Buttons
                 Me.btnBack.Enabled = False
-            Case 7
+            Case StepNames.Finish
                 'Buttons
                 Me.btnNext.Visible = False
                 Me.btnBack.Visible = False

@@ -129,7 +129,7 @@ Public Class frmManageTemplates
         For i = 0 To txtSMS.Text.Length - 1 Step 1
             If AscW(txtSMS.Text.Chars(i)) > 255 Then
                 EncodingType = "Unicode"
-                SMSEncoding = 2
+                SMSEncoding = Database.SMSEncoding.UCS2
                 Exit For
             End If
         Next
@@ -139,7 +139,7 @@ Public Class frmManageTemplates
             For i = 0 To txtSMS.Text.Length - 1 Step 1
                 If AscW(txtSMS.Text.Chars(i)) > 127 Then
                     EncodingType = "8-Bit(Octet)"
-                    SMSEncoding = 1
+                    SMSEncoding = Database.SMSEncoding.Octet
                     Exit For
                 End If
             Next
@@ -148,7 +148,7 @@ Public Class frmManageTemplates
         'Check if 7-Bit(GSM)
         If EncodingType = "" Then
             EncodingType = "7-Bit(GSM)"
-            SMSEncoding = 0
+            SMSEncoding = Database.SMSEncoding.GSM
         End If
 
         lblEncoding.Text = EncodingType & " Encoding"
