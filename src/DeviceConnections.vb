@@ -112,7 +112,6 @@ Public Class DeviceConnections
         End With
     End Sub
     Private Shared Sub ConnectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim tsi As ToolStripMenuItem = sender
         Connect()
     End Sub
     Private Shared Sub DeviceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

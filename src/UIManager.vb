@@ -220,7 +220,7 @@ Class UIManager
         Dim pt As Point = New Point(0, 0)
         'Shows a form with panel... 
         f.FormBorderStyle = FormBorderStyle.None
-        f.MdiParent = DirectCast(MDIForm, Form)
+        f.MdiParent = MDIForm
         ' Manual start position makes the Location set below be honoured.
         f.StartPosition = FormStartPosition.Manual
         Dim lbl As Label = CType(f.Controls.Find("lblTitle", True)(0), Label)
@@ -263,7 +263,7 @@ Class UIManager
         Dim pt As Point = New Point(0, 0)
         'Shows a form with panel... 
         f.FormBorderStyle = FormBorderStyle.None
-        f.MdiParent = DirectCast(MDIForm, Form)
+        f.MdiParent = MDIForm
         f.StartPosition = FormStartPosition.Manual
         Dim lbl As Label = CType(f.Controls.Find("lblTitle", True)(0), Label)
         MDIForm.Text = VSLicenseManager.GetAppTitle(lbl.Text)

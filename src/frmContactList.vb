@@ -164,9 +164,9 @@ Public Class frmContactList
 
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If txtSearch.Text.ToLower = "active" Then
-            dtContacts.DefaultView.RowFilter = String.Format("IsActive = True", txtSearch.Text)
+            dtContacts.DefaultView.RowFilter = "IsActive = True"
         ElseIf txtSearch.Text.ToLower = "not active" Then
-            dtContacts.DefaultView.RowFilter = String.Format("IsActive = False", txtSearch.Text)
+            dtContacts.DefaultView.RowFilter = "IsActive = False"
         Else
             ' Matches the text anywhere in any of the five visible text columns. "active" and "not
             ' active" (any case) are the autocomplete entries and filter on IsActive instead.
@@ -340,7 +340,7 @@ Public Class frmContactList
                 MessageBox.Show("No Contacts selected")
             End If
         Else
-            Dim frm As New frmComposeSMS
+            Dim frm As frmComposeSMS
             frm = frmComposeSMS.ShowMe()
             If frm Is Nothing Then Exit Sub
             Dim i As Integer

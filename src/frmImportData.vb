@@ -193,8 +193,7 @@ Public Class frmImportData
     End Sub
 
     Private Sub frmImportData_WizardStepArrived(ByVal sender As Object, ByVal e As WizardStepArrivedEventArgs) Handles Me.WizardStepArrived
-        Dim _e As WizardStepArrivedEventArgs = e
-        Select Case _e.ArrivedStep
+        Select Case e.ArrivedStep
             Case StepNames.ConfirmImport
                 If (Importer.ImportType = DataImporter.ImportTypes.ContactsFromTally) Then
                     Me.lblTallyConfirm.Visible = True
@@ -223,13 +222,11 @@ Public Class frmImportData
     End Sub
 
     Private Sub frmImportData_WizardStepValidate(ByVal sender As Object, ByVal e As WizardValidateStepEventArgs) Handles Me.WizardStepValidate
-        Dim _event As WizardValidateStepEventArgs
-        _event = e
-        Select Case _event.StepToValidate
+        Select Case e.StepToValidate
             Case StepNames.Start
                 If (Me.lstFileTypes.SelectedIndex = -1) Then
                     MessageBox.Show("Please, select a Source File Type", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    _event.Cancel = True
+                    e.Cancel = True
                 Else
                     'Prepare for Locate File
                     PrepareForLocateFile()
@@ -238,25 +235,25 @@ Public Class frmImportData
                     If (Importer.ImportType = DataImporter.ImportTypes.ContactsFromOutlook) Then
                         ' Outlook has no file to locate. Tally has no file, section or options, so
                         ' it goes straight to confirmation.
-                        _event.JumpTo = StepNames.LocateSection
+                        e.JumpTo = StepNames.LocateSection
                     ElseIf (Importer.ImportType = DataImporter.ImportTypes.ContactsFromTally) Then
-                        _event.JumpTo = StepNames.ConfirmImport
+                        e.JumpTo = StepNames.ConfirmImport
                     End If
 
                 End If
             Case StepNames.LocateFile
                 If (Me.txtFileName.Text.Length = 0) Then
                     MessageBox.Show("Please, locate a Source File", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    _event.Cancel = True
+                    e.Cancel = True
                 ElseIf (Not IO.File.Exists(Me.txtFileName.Text)) Then
                     MessageBox.Show("File does not exists. Please locate another.", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The browse dialog is reopened, but the step still stays put, so the user
                     ' must press Next again.
                     btnBrowserFile_Click(btnBrowserFile, EventArgs.Empty)
-                    _event.Cancel = True
+                    e.Cancel = True
                 End If
 
-                If (_event.Cancel = False) Then
+                If (e.Cancel = False) Then
                     'set file name
                     Importer.FileName = Me.txtFileName.Text
 
@@ -266,7 +263,7 @@ Public Class frmImportData
                         PrepareOptions()
                         ' CSV has no sheets, so the Locate Source step is skipped and options are
                         ' prepared here instead.
-                        _event.JumpTo = StepNames.Options
+                        e.JumpTo = StepNames.Options
                     Else
                         'Prepare for Locate Section
                         PrepareForLocateSection()
@@ -277,7 +274,7 @@ Public Class frmImportData
                 If (Importer.ImportType = DataImporter.ImportTypes.ContactsFromExcel Or Importer.ImportType = DataImporter.ImportTypes.SMSFromExcel) Then
                     If (Me.ddlSelectSheet.SelectedIndex = -1) Then
                         MessageBox.Show("Please, Select Excel Sheet.", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        _event.Cancel = True
+                        e.Cancel = True
                     Else
                         'Prepare Options Data
                         PrepareOptions()
@@ -285,7 +282,7 @@ Public Class frmImportData
                 ElseIf (Importer.ImportType = DataImporter.ImportTypes.ContactsFromOutlook) Then
                     If (Me.tvOutlookFolders.SelectedNode Is Nothing) Then
                         MessageBox.Show("Please, Select a Contact Folder.", "Import Data", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        _event.Cancel = True
+                        e.Cancel = True
                     Else
                         Importer.ContactFolder = Me.tvOutlookFolders.SelectedNode.Tag
 
@@ -294,7 +291,7 @@ Public Class frmImportData
                     End If
                 End If
             Case StepNames.Options
-                _event.Cancel = (Not ValidateOpions())
+                e.Cancel = (Not ValidateOpions())
             Case StepNames.ConfirmImport
                 ' The import starts during validation, before the progress step is shown.
                 StartImport()

@@ -180,9 +180,8 @@ Public Class frmOutbox
     End Sub
 
     Private Sub btnOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOptions.Click
-        With CType(sender, Button)
-            cmnOptions.Show(CType(sender, Button), New Point(0, .Height))
-        End With
+        Dim btn As Button = CType(sender, Button)
+        cmnOptions.Show(btn, New Point(0, btn.Height))
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
