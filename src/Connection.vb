@@ -103,17 +103,17 @@ Public Class Connection
     Public Sub GetSenderInfoFromProfileId(ByVal ProfileId As Integer)
         ' If no row matches, every field keeps its previous value, so SenderProfileId stays 0 when
         ' it was never set.
-        Dim sella As DataRow() = SenderProfiles.AllItemsInMemory.Select("ProfileId=" & ProfileId)
+        Dim profileRows As DataRow() = SenderProfiles.AllItemsInMemory.Select("ProfileId=" & ProfileId)
 
-        If sella.Length > 0 Then
-            SenderId = sella(0)("SenderId")
-            SenderProfileType = sella(0)("Type")
-            SenderProfileId = sella(0)("ProfileId")
-            SenderProfileName = sella(0)("Name")
-            SenderIMSI = sella(0)("imsi")
-            SenderBaud = sella(0)("Baudrate")
-            SenderProfileDefaultPort = sella(0)("DefaultPort")
-            SenderProfileSendingDelay = sella(0)("SMSSendingDelay")
+        If profileRows.Length > 0 Then
+            SenderId = profileRows(0)("SenderId")
+            SenderProfileType = profileRows(0)("Type")
+            SenderProfileId = profileRows(0)("ProfileId")
+            SenderProfileName = profileRows(0)("Name")
+            SenderIMSI = profileRows(0)("imsi")
+            SenderBaud = profileRows(0)("Baudrate")
+            SenderProfileDefaultPort = profileRows(0)("DefaultPort")
+            SenderProfileSendingDelay = profileRows(0)("SMSSendingDelay")
         End If
     End Sub
 

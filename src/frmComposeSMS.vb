@@ -545,7 +545,7 @@ Public Class frmComposeSMS
         Else
             ' The combo index is used directly as the dvSenders index.
             Dim row As DataRow = dvSenders(lstSenders.SelectedIndex).Row
-            Dim SenderType As Short = 4
+            Dim ValidityPeriod As Short = 4
             Dim Total As Integer = 0
 
             Total += dtReceivers.Rows.Count
@@ -561,9 +561,9 @@ Public Class frmComposeSMS
                     ' Drafts keep lists unexpanded: a list row is saved with contact 0, an empty
                     ' mobile, and the list Id in its own argument.
                     If rowR.Item("IsList") = False Then
-                        Drafts.Add(cmd, Me.txtSMS.Text, CInt(rowR.Item("ContactId")), CStr(row.Item("SenderId")), CStr(rowR.Item("Mobile")), chkFlash.Checked, SenderType, SMSEncoding, chkDelieryReport.Checked, 0, CInt(row.Item("ProfileId")))
+                        Drafts.Add(cmd, Me.txtSMS.Text, CInt(rowR.Item("ContactId")), CStr(row.Item("SenderId")), CStr(rowR.Item("Mobile")), chkFlash.Checked, ValidityPeriod, SMSEncoding, chkDelieryReport.Checked, 0, CInt(row.Item("ProfileId")))
                     Else
-                        Drafts.Add(cmd, Me.txtSMS.Text, 0, CStr(row.Item("SenderId")), "", chkFlash.Checked, SenderType, SMSEncoding, chkDelieryReport.Checked, CInt(rowR.Item("ContactId")), CInt(row.Item("ProfileId")))
+                        Drafts.Add(cmd, Me.txtSMS.Text, 0, CStr(row.Item("SenderId")), "", chkFlash.Checked, ValidityPeriod, SMSEncoding, chkDelieryReport.Checked, CInt(rowR.Item("ContactId")), CInt(row.Item("ProfileId")))
                     End If
 
                     UIManager.ShowProgress(i + 1, Total, "Saving Drafts")
@@ -595,7 +595,7 @@ Public Class frmComposeSMS
 
         Dim row As DataRow = dvSenders(lstSenders.SelectedIndex).Row
         Dim ProfileId As Integer = CInt(row.Item("ProfileID"))
-        Dim SenderType As Short = 4
+        Dim ValidityPeriod As Short = 4
         Dim Total As Integer = 0
 
         Total += dtReceivers.Rows.Count
@@ -633,7 +633,7 @@ Public Class frmComposeSMS
             For i As Integer = 0 To dtReceivers.Rows.Count - 1
                 rowR = dtReceivers.Rows(i)
 
-                Outbox.Add(cmd, Me.txtSMS.Text, CInt(rowR.Item("ContactId")), CStr(row.Item("SenderId")), CStr(rowR.Item("Mobile")), chkFlash.Checked, SenderType, SMSEncoding, chkDelieryReport.Checked, CInt(row.Item("ProfileId")), Now)
+                Outbox.Add(cmd, Me.txtSMS.Text, CInt(rowR.Item("ContactId")), CStr(row.Item("SenderId")), CStr(rowR.Item("Mobile")), chkFlash.Checked, ValidityPeriod, SMSEncoding, chkDelieryReport.Checked, CInt(row.Item("ProfileId")), Now)
 
                 UIManager.ShowProgress(i + 1, Total, "Saving to Outbox")
                 Application.DoEvents()

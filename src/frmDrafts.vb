@@ -127,7 +127,7 @@ Public Class frmDrafts
         DeleteSMS()
     End Sub
 
-    Private Sub gvDrafts_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles gvSMS.CellFormatting
+    Private Sub gvSMS_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles gvSMS.CellFormatting
 
         If e.RowIndex < 0 Then Exit Sub
         ' Contact name wins over list name, which wins over the raw number; Val of a value joined

@@ -74,8 +74,8 @@ Public Class frmManageAutoText
             Exit Sub
         End If
         If lstList.SelectedIndex >= 0 Then
-            Dim UserId As Integer = CInt(dvAutoText(lstList.SelectedIndex)("AutoTextId"))
-            AutoText.Update(UserId, Me.txtTitle.Text, Me.txtRawData.Text, Me.txtAlternateText.Text)
+            Dim AutoTextId As Integer = CInt(dvAutoText(lstList.SelectedIndex)("AutoTextId"))
+            AutoText.Update(AutoTextId, Me.txtTitle.Text, Me.txtRawData.Text, Me.txtAlternateText.Text)
             IsChanged = True
             PopulateLists()
         Else

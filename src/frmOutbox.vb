@@ -188,7 +188,7 @@ Public Class frmOutbox
         Me.Close()
     End Sub
 
-    Private Sub gvDrafts_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles gvSMS.CellFormatting
+    Private Sub gvSMS_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles gvSMS.CellFormatting
         If e.RowIndex >= 0 Then
             ' The column is found by its header text, so renaming the "To" header stops the
             ' substitution.
