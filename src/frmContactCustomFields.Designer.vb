@@ -27,7 +27,7 @@ Partial Class frmContactCustomFields
         Me.btnUpdate = New System.Windows.Forms.Button()
         Me.btnAdd = New System.Windows.Forms.Button()
         Me.lstList = New System.Windows.Forms.ListBox()
-        Me.txtListName = New SMSFrenzy.vTextBox()
+        Me.txtFieldName = New SMSFrenzy.vTextBox()
         Me.lblTitle = New System.Windows.Forms.Label()
         Me.pnlBottom = New System.Windows.Forms.Panel()
         Me.pnlBottom.SuspendLayout()
@@ -89,16 +89,16 @@ Partial Class frmContactCustomFields
         Me.lstList.Size = New System.Drawing.Size(702, 296)
         Me.lstList.TabIndex = 5
         '
-        'txtListName
+        'txtFieldName
         '
-        Me.txtListName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.txtFieldName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtListName.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtListName.Location = New System.Drawing.Point(12, 60)
-        Me.txtListName.Name = "txtListName"
-        Me.txtListName.Size = New System.Drawing.Size(702, 26)
-        Me.txtListName.TabIndex = 1
-        Me.txtListName.WaterMarkText = "Enter Field Name"
+        Me.txtFieldName.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFieldName.Location = New System.Drawing.Point(12, 60)
+        Me.txtFieldName.Name = "txtFieldName"
+        Me.txtFieldName.Size = New System.Drawing.Size(702, 26)
+        Me.txtFieldName.TabIndex = 1
+        Me.txtFieldName.WaterMarkText = "Enter Field Name"
         '
         'lblTitle
         '
@@ -133,7 +133,7 @@ Partial Class frmContactCustomFields
         Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.btnAdd)
         Me.Controls.Add(Me.lstList)
-        Me.Controls.Add(Me.txtListName)
+        Me.Controls.Add(Me.txtFieldName)
         Me.Name = "frmContactCustomFields"
         Me.Text = "Manage Contact Custom fields"
         Me.pnlBottom.ResumeLayout(False)
@@ -146,7 +146,7 @@ Partial Class frmContactCustomFields
     Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents lstList As System.Windows.Forms.ListBox
-    Friend WithEvents txtListName As vTextBox
+    Friend WithEvents txtFieldName As vTextBox
     Friend WithEvents lblTitle As System.Windows.Forms.Label
     Friend WithEvents pnlBottom As System.Windows.Forms.Panel
 End Class

@@ -34,24 +34,24 @@ Public Class frmContactCustomFields
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If Me.txtListName.Text.Length = 0 Then
+        If Me.txtFieldName.Text.Length = 0 Then
             MessageBox.Show("Please, Enter Field Name", "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf lstList.Items.Count >= ContactCustomFields.MAX_FIELD_COUNT Then
             MessageBox.Show(String.Format("Maximum {0} Fields can be added", ContactCustomFields.MAX_FIELD_COUNT), "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
-            ContactCustomFields.Add(Me.txtListName.Text)
+            ContactCustomFields.Add(Me.txtFieldName.Text)
             Me.IsChanged = True
             Me.PopulateLists()
         End If
     End Sub
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
-        If Me.txtListName.Text.Length = 0 Then
+        If Me.txtFieldName.Text.Length = 0 Then
             MessageBox.Show("Please, Enter Field Name", "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf Me.lstList.SelectedIndex >= 0 Then
             ' List positions match view rows because the list is filled from row 0 in view order.
             Dim Id As Integer = dvCF.Item(Me.lstList.SelectedIndex)("Id")
-            ContactCustomFields.Update(Id, Me.txtListName.Text)
+            ContactCustomFields.Update(Id, Me.txtFieldName.Text)
             Me.IsChanged = True
             Me.PopulateLists()
         End If
@@ -78,9 +78,9 @@ Public Class frmContactCustomFields
 
     Private Sub lstList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstList.SelectedIndexChanged
         If Me.lstList.SelectedIndex >= 0 Then
-            Me.txtListName.Text = lstList.SelectedItem.ToString
+            Me.txtFieldName.Text = lstList.SelectedItem.ToString
         Else
-            Me.txtListName.Text = ""
+            Me.txtFieldName.Text = ""
         End If
     End Sub
 

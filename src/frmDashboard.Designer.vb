@@ -49,9 +49,9 @@ Partial Class frmDashboard
         Me.lblTitle = New System.Windows.Forms.Label
         Me.PictureBox3 = New System.Windows.Forms.PictureBox
         Me.PictureBox4 = New System.Windows.Forms.PictureBox
-        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel
-        Me.LinkLabel2 = New System.Windows.Forms.LinkLabel
-        Me.LinkLabel3 = New System.Windows.Forms.LinkLabel
+        Me.lbnCreateSenderProfile = New System.Windows.Forms.LinkLabel
+        Me.lbnComposeSMS = New System.Windows.Forms.LinkLabel
+        Me.lbnSendSMS = New System.Windows.Forms.LinkLabel
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel5.SuspendLayout()
         Me.FlowLayoutPanel3.SuspendLayout()
@@ -406,53 +406,53 @@ Partial Class frmDashboard
         Me.PictureBox4.TabIndex = 36
         Me.PictureBox4.TabStop = False
         '
-        'LinkLabel1
+        'lbnCreateSenderProfile
         '
-        Me.LinkLabel1.Font = New System.Drawing.Font("Verdana", 14.0!)
-        Me.LinkLabel1.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me.LinkLabel1.LinkColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LinkLabel1.Location = New System.Drawing.Point(84, 186)
-        Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.Size = New System.Drawing.Size(256, 23)
-        Me.LinkLabel1.TabIndex = 37
-        Me.LinkLabel1.TabStop = True
-        Me.LinkLabel1.Text = "Create Sender Profile"
-        Me.LinkLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lbnCreateSenderProfile.Font = New System.Drawing.Font("Verdana", 14.0!)
+        Me.lbnCreateSenderProfile.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.lbnCreateSenderProfile.LinkColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lbnCreateSenderProfile.Location = New System.Drawing.Point(84, 186)
+        Me.lbnCreateSenderProfile.Name = "lbnCreateSenderProfile"
+        Me.lbnCreateSenderProfile.Size = New System.Drawing.Size(256, 23)
+        Me.lbnCreateSenderProfile.TabIndex = 37
+        Me.lbnCreateSenderProfile.TabStop = True
+        Me.lbnCreateSenderProfile.Text = "Create Sender Profile"
+        Me.lbnCreateSenderProfile.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LinkLabel2
+        'lbnComposeSMS
         '
-        Me.LinkLabel2.Font = New System.Drawing.Font("Verdana", 14.0!)
-        Me.LinkLabel2.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me.LinkLabel2.LinkColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LinkLabel2.Location = New System.Drawing.Point(84, 265)
-        Me.LinkLabel2.Name = "LinkLabel2"
-        Me.LinkLabel2.Size = New System.Drawing.Size(256, 23)
-        Me.LinkLabel2.TabIndex = 38
-        Me.LinkLabel2.TabStop = True
-        Me.LinkLabel2.Text = "Compose SMS"
-        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lbnComposeSMS.Font = New System.Drawing.Font("Verdana", 14.0!)
+        Me.lbnComposeSMS.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.lbnComposeSMS.LinkColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lbnComposeSMS.Location = New System.Drawing.Point(84, 265)
+        Me.lbnComposeSMS.Name = "lbnComposeSMS"
+        Me.lbnComposeSMS.Size = New System.Drawing.Size(256, 23)
+        Me.lbnComposeSMS.TabIndex = 38
+        Me.lbnComposeSMS.TabStop = True
+        Me.lbnComposeSMS.Text = "Compose SMS"
+        Me.lbnComposeSMS.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LinkLabel3
+        'lbnSendSMS
         '
-        Me.LinkLabel3.Font = New System.Drawing.Font("Verdana", 14.0!)
-        Me.LinkLabel3.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me.LinkLabel3.LinkColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LinkLabel3.Location = New System.Drawing.Point(84, 346)
-        Me.LinkLabel3.Name = "LinkLabel3"
-        Me.LinkLabel3.Size = New System.Drawing.Size(256, 23)
-        Me.LinkLabel3.TabIndex = 39
-        Me.LinkLabel3.TabStop = True
-        Me.LinkLabel3.Text = "Send SMS"
-        Me.LinkLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lbnSendSMS.Font = New System.Drawing.Font("Verdana", 14.0!)
+        Me.lbnSendSMS.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.lbnSendSMS.LinkColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lbnSendSMS.Location = New System.Drawing.Point(84, 346)
+        Me.lbnSendSMS.Name = "lbnSendSMS"
+        Me.lbnSendSMS.Size = New System.Drawing.Size(256, 23)
+        Me.lbnSendSMS.TabIndex = 39
+        Me.lbnSendSMS.TabStop = True
+        Me.lbnSendSMS.Text = "Send SMS"
+        Me.lbnSendSMS.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'frmDashboard
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(737, 497)
-        Me.Controls.Add(Me.LinkLabel3)
-        Me.Controls.Add(Me.LinkLabel2)
-        Me.Controls.Add(Me.LinkLabel1)
+        Me.Controls.Add(Me.lbnSendSMS)
+        Me.Controls.Add(Me.lbnComposeSMS)
+        Me.Controls.Add(Me.lbnCreateSenderProfile)
         Me.Controls.Add(Me.PictureBox4)
         Me.Controls.Add(Me.PictureBox3)
         Me.Controls.Add(Me.lblTitle)
@@ -512,7 +512,7 @@ Partial Class frmDashboard
     Friend WithEvents lbnTillDateSMS As System.Windows.Forms.LinkLabel
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
-    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
-    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
-    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbnCreateSenderProfile As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbnComposeSMS As System.Windows.Forms.LinkLabel
+    Friend WithEvents lbnSendSMS As System.Windows.Forms.LinkLabel
 End Class

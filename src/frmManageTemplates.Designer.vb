@@ -32,7 +32,7 @@ Partial Class frmManageTemplates
         Me.lblTitle = New System.Windows.Forms.Label
         Me.pnlBottom = New System.Windows.Forms.Panel
         Me.txtSMS = New System.Windows.Forms.RichTextBox
-        Me.txtListName = New vTextBox
+        Me.txtTemplateName = New vTextBox
         Me.lblCharCount = New System.Windows.Forms.Label
         Me.lblSMSFragments = New System.Windows.Forms.Label
         Me.lblEncoding = New System.Windows.Forms.Label
@@ -154,16 +154,16 @@ Partial Class frmManageTemplates
         Me.txtSMS.TabIndex = 2
         Me.txtSMS.Text = ""
         '
-        'txtListName
+        'txtTemplateName
         '
-        Me.txtListName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.txtTemplateName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtListName.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtListName.Location = New System.Drawing.Point(12, 60)
-        Me.txtListName.Name = "txtListName"
-        Me.txtListName.Size = New System.Drawing.Size(379, 26)
-        Me.txtListName.TabIndex = 1
-        Me.txtListName.WaterMarkText = "Enter Template Name"
+        Me.txtTemplateName.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTemplateName.Location = New System.Drawing.Point(12, 60)
+        Me.txtTemplateName.Name = "txtTemplateName"
+        Me.txtTemplateName.Size = New System.Drawing.Size(379, 26)
+        Me.txtTemplateName.TabIndex = 1
+        Me.txtTemplateName.WaterMarkText = "Enter Template Name"
         '
         'lblCharCount
         '
@@ -228,7 +228,7 @@ Partial Class frmManageTemplates
         Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.btnAdd)
         Me.Controls.Add(Me.lstList)
-        Me.Controls.Add(Me.txtListName)
+        Me.Controls.Add(Me.txtTemplateName)
         Me.Name = "frmManageTemplates"
         Me.Text = "Manage SMS Templates"
         Me.pnlBottom.ResumeLayout(False)
@@ -241,7 +241,7 @@ Partial Class frmManageTemplates
     Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents lstList As System.Windows.Forms.ListBox
-    Friend WithEvents txtListName As SMSFrenzy.vTextBox
+    Friend WithEvents txtTemplateName As SMSFrenzy.vTextBox
     Friend WithEvents lblTitle As System.Windows.Forms.Label
     Friend WithEvents pnlBottom As System.Windows.Forms.Panel
     Friend WithEvents txtSMS As System.Windows.Forms.RichTextBox

@@ -49,26 +49,26 @@ Public Class frmManageTemplates
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If txtListName.Text.Length = 0 Then
+        If txtTemplateName.Text.Length = 0 Then
             MessageBox.Show("Please, Enter Template Name", "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
-        Templates.AddUser(txtListName.Text, txtSMS.Text)
+        Templates.AddUser(txtTemplateName.Text, txtSMS.Text)
         IsChanged = True
 
         PopulateLists()
     End Sub
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
-        If txtListName.Text.Length = 0 Then
+        If txtTemplateName.Text.Length = 0 Then
             MessageBox.Show("Please, Enter Template Name", "Saving", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
         If lstList.SelectedIndex >= 0 Then
             Dim TemplateId As Integer = dvTemplates(lstList.SelectedIndex)("TemplateId")
-            Templates.Update(TemplateId, txtListName.Text, txtSMS.Text)
+            Templates.Update(TemplateId, txtTemplateName.Text, txtSMS.Text)
             IsChanged = True
             PopulateLists()
         Else
@@ -105,12 +105,12 @@ Public Class frmManageTemplates
 
     Private Sub lstList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstList.SelectedIndexChanged
         If lstList.SelectedIndex >= 0 Then
-            txtListName.ReadOnly = dvTemplates(lstList.SelectedIndex)("IsReadonly")
-            txtListName.Text = dvTemplates(lstList.SelectedIndex)("Title")
+            txtTemplateName.ReadOnly = dvTemplates(lstList.SelectedIndex)("IsReadonly")
+            txtTemplateName.Text = dvTemplates(lstList.SelectedIndex)("Title")
             txtSMS.Text = dvTemplates(lstList.SelectedIndex)("Body")
         Else
             ' Only the name is cleared; the body text and ReadOnly state stay as they were.
-            txtListName.Text = ""
+            txtTemplateName.Text = ""
         End If
     End Sub
 
@@ -159,10 +159,10 @@ Public Class frmManageTemplates
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        txtListName.Text = ""
+        txtTemplateName.Text = ""
         txtSMS.Text = ""
         ' Unlocks the name after a read-only template was shown, so a new one can be entered.
-        txtListName.ReadOnly = False
+        txtTemplateName.ReadOnly = False
         lstList.SelectedIndex = -1
     End Sub
 

@@ -145,7 +145,7 @@ Public Class ContactScreenTests
         frmContactCustomFields.ShowMeModal()
         Dim cf As frmContactCustomFields = Child(Of frmContactCustomFields)()
         For Each name As String In {"A", "B", "C", "D", "E", "F"}
-            cf.txtListName.Text = name
+            cf.txtFieldName.Text = name
             Using New MessageBoxAnswerer(DialogResult.OK)
                 cf.btnAdd.PerformClick()
             End Using
@@ -153,7 +153,7 @@ Public Class ContactScreenTests
         Assert.Equal(5, ContactCustomFields.GetAll().Rows.Count)
 
         cf.lstList.SelectedIndex = 0
-        cf.txtListName.Text = "Company"
+        cf.txtFieldName.Text = "Company"
         cf.btnUpdate.PerformClick()
         cf.lstList.SelectedIndex = 4
         cf.btnDelete.PerformClick()

@@ -141,7 +141,7 @@ Public Class MessageListScreenTests
 
         Main.TemplatesToolStripMenuItem.PerformClick()
         Dim t As frmManageTemplates = Child(Of frmManageTemplates)()
-        t.txtListName.Text = "Promo"
+        t.txtTemplateName.Text = "Promo"
         t.txtSMS.Text = "50% off"
         t.btnAdd.PerformClick()
         t.lstList.SelectedIndex = t.lstList.Items.IndexOf("Promo")
@@ -210,7 +210,7 @@ Public Class MessageListScreenTests
                                                       asked = True
                                                       f.btnCancel.PerformClick()
                                                   End Sub)
-            Raise(dash.LinkLabel3, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(dash.LinkLabel3.Links(0)))
+            Raise(dash.lbnSendSMS, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(dash.lbnSendSMS.Links(0)))
         End Using
         Assert.True(asked)
     End Sub
