@@ -206,6 +206,10 @@ Class UIManager
             child = CType(asm.CreateInstance("SMSFrenzy." + Name), Form)
             ShowFormWithPanel(child)
         Else
+            ' A click on the left menu makes its link the main form's active control. The screen in
+            ' front is made that control again: Mono deactivates it on the switch only then, and
+            ' raises Activated only for a screen that was deactivated since.
+            If MDIForm.ActiveMdiChild IsNot child Then MDIForm.ActiveControl = MDIForm.ActiveMdiChild
             child.Activate()
         End If
         Return child
