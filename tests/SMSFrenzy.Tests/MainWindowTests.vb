@@ -27,8 +27,7 @@ Public Class MainWindowTests
         ' A click on a left-menu link makes the link the main window's active control.
         Dim click = Sub(link As LinkLabel)
                         f.ActiveControl = link
-                        link.GetType().GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
-                        Application.DoEvents()
+                        ScreenTest.Raise(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
                     End Sub
         Try
             f.WorkOfflineToolStripMenuItem.Checked = True

@@ -157,7 +157,7 @@ Public MustInherit Class ScreenTest
     ''' <summary>
     ''' Raises a control's event through its protected On... method, as a key press or a click does.
     ''' </summary>
-    Protected Shared Sub Raise(ByVal control As Control, ByVal onMethod As String, ByVal e As EventArgs)
+    Friend Shared Sub Raise(ByVal control As Control, ByVal onMethod As String, ByVal e As EventArgs)
         control.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {e})
         Application.DoEvents()
     End Sub
